@@ -1,0 +1,23 @@
+Namespace Cylaza.Mediware.CAS.Domain
+
+    Public Class DepartmentIssueBLL
+
+        ''' <summary>
+        ''' The item's unexpired batches with stock in the outlet, first expiring first.
+        ''' </summary>
+        Public Function GeBatchDetailsForMedicine(itCode As String, outlet As String) As DataTable
+            Return Db.Table(
+                "SELECT s.itc_batchno AS ""ITC_BATCHNO"", to_char(s.itd_expdate, 'DD/MM/YYYY') AS ""ITD_EXPDATE"", s.itn_prate AS ""ITN_PRATE"", " &
+                "       s.itc_purtype AS ""ITC_PURTYPE"", s.itc_mrptype AS ""ITC_MRPTYPE"", s.itn_strip AS ""ITN_STRIP"", s.su_code AS ""SU_CODE"", " &
+                "       s.itn_pack AS ""ITN_PACK"", COALESCE(s.tx_code, '') AS ""TX_CODE"", COALESCE(t.txn_salper, 0) AS ""TXN_SALPER"", " &
+                "       COALESCE(t.txn_cessper, 0) AS ""TXN_CESSPER"", COALESCE(t.txc_desc, '') AS ""TXC_DESC"", to_char(s.itd_docdt, 'DD/MM/YYYY') AS ""ITD_DOCDT"", " &
+                "       s.itc_docno AS ""ITC_DOCNO"", s.itc_doctype AS ""ITC_DOCTYPE"", s.itn_qty AS ""ITN_QTY"", s.itc_slno::text AS ""ITC_SLNO"", " &
+                "       s.itn_loose AS ""ITN_LOOSE"", s.itn_mrp AS ""ITN_MRP"" " &
+                "FROM stock s LEFT JOIN tax t ON t.tx_code = s.tx_code " &
+                "WHERE s.it_code = @p0 AND s.ou_code = @p1 AND s.itd_expdate >= current_date AND (s.itn_qty > 0 OR s.itn_loose > 0) " &
+                "ORDER BY s.itd_expdate, s.itc_slno", itCode, outlet)
+        End Function
+
+    End Class
+
+End Namespace
