@@ -594,4 +594,9 @@ Partial Class NS_IssuetoPatientDup
             Return False
         End Try
     End Function
+    ''' <summary>Runs the script in the browser after this response.</summary>
+    Private Sub RunScript(script As String, onReady As Boolean)
+        _genFun.RunScript(Me, script, onReady)
+    End Sub
+
 End Class

@@ -4,8 +4,8 @@ Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls
 Imports System.Web
 Imports System.Globalization
-Imports Cylaza.Sysatro.CAS.Domain
-Imports Cylaza.Sysatro.CAS.Core
+Imports Cylaza.Mediware.CAS.Domain
+Imports Cylaza.Mediware.CAS.Core
 #End Region
 
 Partial Public Class NS_IssuetoPatientDup
@@ -14,10 +14,9 @@ Partial Public Class NS_IssuetoPatientDup
 
 #Region "Fill Repeater"
     ''' <summary>
-    ''' This page field holds the hospital decimal setting only in a request that ran
-    ''' HdnPatSearch_ServerClick. In any other request it is 0.
+    ''' The hospital decimal setting; Page_Load sets it on every request.
     ''' </summary>
-    Dim decimalCount As Decimal
+    Dim decimalCount As Integer
 #End Region
 
     Protected WithEvents hidScheme As HtmlInputHidden
@@ -32,7 +31,7 @@ Partial Public Class NS_IssuetoPatientDup
     Protected WithEvents BtnView As Button
     Protected WithEvents btSave As Button
 
-    Protected Sub RptMasterData_ItemCommand(source As Object, e As RepeaterCommandEventArgs)
+    Protected Sub RptMasterData_ItemCommand(source As Object, e As RepeaterCommandEventArgs) Handles RptMasterData.ItemCommand
         Dim bdate As DateTime
         Dim dt As New DataTable
         Dim IpBLL As New IPConsultBLL
@@ -61,7 +60,7 @@ Partial Public Class NS_IssuetoPatientDup
                     End If
 
                     Dim NurseStationDto As New NurseStationDto
-                    Dim NurseBLL As New Cylaza.Sysatro.CAS.Domain.NurseStationBLL
+                    Dim NurseBLL As New Cylaza.Mediware.CAS.Domain.NurseStationBLL
                     ' Entries from "CA" use the CA outlet code in session and all others use
                     ' OutletCode. Both item-bound handlers apply the same rule, so keep them
                     ' consistent.
@@ -130,7 +129,7 @@ Partial Public Class NS_IssuetoPatientDup
     ''' <summary>
     ''' Sets the co-payment fields in the footer of RptMedicine for the selected scheme and item.
     ''' </summary>
-    Protected Sub btnCopayDummy_Click(sender As Object, e As EventArgs)
+    Protected Sub btnCopayDummy_Click(sender As Object, e As EventArgs) Handles btnCopayDummy.Click
         Try
             If hidScCode.Value <> "" Then
                 Dim dtCopay As New DataTable
@@ -196,7 +195,7 @@ Partial Public Class NS_IssuetoPatientDup
     ''' In the footer, co-payment stays editable only while an insurance serial number or a scheme
     ''' code is set.
     ''' </summary>
-    Protected Sub RptMedicine_ItemDataBound(sender As Object, e As RepeaterItemEventArgs)
+    Protected Sub RptMedicine_ItemDataBound(sender As Object, e As RepeaterItemEventArgs) Handles RptMedicine.ItemDataBound
         Dim ucode As String
         If e.Item.ItemType = ListItemType.Footer Then
             If (Not hidins_slno.Value = "") Or (Not hidScCode.Value = "") Then
@@ -251,6 +250,66 @@ Partial Public Class NS_IssuetoPatientDup
 
     End Sub
 
+    ''' <summary>
+    ''' Loads the admission of Request("IpNo"), or from the main menu the latest one of the patient
+    ''' number in txtPatNo, with the issue number the outlet's counter gives next.
+    ''' </summary>
+    Private Sub FillPatientInfo()
+        Dim dt As DataTable
+        If Request("MenuFrom") = "MM" Then
+            dt = New IPConsultBLL().Get_IPPatientDetails("", txtPatNo.Value.Trim())
+        Else
+            dt = New IPConsultBLL().Get_IPPatientDetails(Request("IpNo"), "")
+        End If
+        If dt.Rows.Count = 0 Then
+            _genFun.RunScript(Me, "ShowError('Warning','Patient not found');", False)
+            Exit Sub
+        End If
+        Dim row As DataRow = dt.Rows(0)
+        Dim admitDate As Date = row("ADMIT_DATE")
+        Div_Patient_Name.InnerText = row("PT_NAME")
+        divLbl_IpNo.InnerText = row("IP_NO")
+        divLbl_AdmitDate.InnerText = admitDate.ToString("dd/MM/yyyy hh:mm tt", CultureInfo.InvariantCulture)
+        divLbl_NursingStation.InnerText = row("NURSING_STATION")
+        divLbl_RoomType.InnerText = row("ROOM_TYPE")
+        Div_Room.InnerText = row("ROOM")
+        divLbl_BedNo.InnerText = row("BED_NO")
+        txtPatNo.Value = row("PT_NO")
+        hidPatNum.Value = row("PT_NO")
+        hdnouIpno.Value = row("IP_NO")
+        hidIpNo.Value = row("IP_NO")
+        hidSaCode.Value = row("SA_CODE")
+        hidInhouse.Value = row("INHOUSE")
+        hidPtCode.Value = row("PT_CODE")
+        hidPtcSex.Value = row("PTC_SEX")
+        hidAddress1.Value = row("ADDRESS1")
+        hidAddress2.Value = row("ADDRESS2")
+        hidpatName.Value = row("PT_NAME")
+        hidCuCode.Value = row("CU_CODE")
+        hidScCode.Value = row("SC_CODE")
+        hidins_slno.Value = row("INS_SLNO")
+        hidPatBedCode.Value = row("BD_CODE")
+        hidPatDoCode.Value = row("DO_CODE")
+        HidDocCode.Value = row("DO_CODE")
+        txtDoc.Value = row("DO_NAME")
+        hidVscSlno.Value = row("VSC_SLNO")
+        hdnAdmitdate.Value = admitDate.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+        ChkInsurance.Checked = row("INS_SLNO") <> ""
+        txtinsch.Value = row("SC_NAME")
+        lblscheme.InnerText = row("SC_NAME")
+        TxtCustomer.Value = row("CU_CODE")
+        Dim outlet As String = If(Request("EntryFrom") = "CA", Session("CAPHOuCode"), Session("OutletCode"))
+        Dim counter As DataTable = _issuetoPatBll.GetIssueCounter(outlet)
+        Div_Issue_Number.InnerText = If(counter.Rows.Count > 0, counter.Rows(0)("ISSUE_NO"), "")
+        txtissueDate.Value = Date.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+        Dim search As New NSPatientSearchBLL()
+        HidCrLmtPntNo.Value = search.GetDiscountLimitNo(row("PT_NO"))
+        Dim balance As String = If(HidCrLmtPntNo.Value = "", Nothing, search.GetAvailableDIscountBalance(HidCrLmtPntNo.Value))
+        CreditLimtMsg.Visible = balance <> Nothing AndAlso balance <> "0"
+        CreditLimtMsg.InnerHtml = If(CreditLimtMsg.Visible, balance, "")
+        CheckIPCreditLimit()
+    End Sub
+
     Protected Sub CheckIPCreditLimit(Optional Mode As String = "")
         Dim _objBLL As New ServiceEntryBLL
         Dim strErrMessage As String = ""
@@ -291,7 +350,7 @@ Partial Public Class NS_IssuetoPatientDup
 
     End Sub
 
-    Protected Sub MsgButton_Click(sender As Object, e As EventArgs)
+    Protected Sub MsgButton_Click(sender As Object, e As EventArgs) Handles MsgButton.Click
         Dim _genFun As New GenFunction()
         Try
             ' Only the "ContinueSave" state replays the save button click on the client. Any other
@@ -303,7 +362,7 @@ Partial Public Class NS_IssuetoPatientDup
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
-    Protected Sub RptMasterData_ItemDataBound(sender As Object, e As RepeaterItemEventArgs)
+    Protected Sub RptMasterData_ItemDataBound(sender As Object, e As RepeaterItemEventArgs) Handles RptMasterData.ItemDataBound
         Try
             If e.Item.ItemType = ListItemType.Item Or e.Item.ItemType = ListItemType.AlternatingItem Then
                 Dim ucode As String

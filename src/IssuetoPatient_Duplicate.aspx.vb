@@ -1,6 +1,6 @@
 Imports System.Data
 Imports System.Data.SqlTypes
-Imports CylazaFx40.Sysatro.CAS.Domain
+Imports Cylaza.Mediware.CAS.Domain
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web.UI.HtmlControls
@@ -16,7 +16,17 @@ Partial Class NS_IssuetoPatientDup
 
 #Region "Common Event"
 
-    Protected Sub RptMedicine_ItemCommand(ByVal source As System.Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs)
+    ''' <summary>Gives _DtChildtab the columns of a listed medicine's batch rows (RptAllData).</summary>
+    Private Sub FillChildRepeater()
+        For Each column As String In {"MedCode", "Qty", "Loose", "BatchNo", "PRate", "Amount", "ExpDate", "PurType", "MrpType", "Mrp", "ActMrp",
+                                      "OriginalMrp", "Strip", "Stockable", "BatchRod", "QoH", "SUCode", "ItnPack", "TxCode", "ActTxCode", "TxSlaper",
+                                      "Cessper", "DocDt", "DocNo", "DocType", "ItcSlno", "ActQty", "ActLoose", "Disc", "Discper", "Coper", "Copayamt",
+                                      "TaxAmount", "CessAmount"}
+            _DtChildtab.Columns.Add(column)
+        Next
+    End Sub
+
+    Protected Sub RptMedicine_ItemCommand(ByVal source As System.Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles RptMedicine.ItemCommand
         Dim _GenFun As New GenFunction
         Dim DtFooterrepeatr As New DataTable
         Dim Dr As DataRow
@@ -186,13 +196,13 @@ Partial Class NS_IssuetoPatientDup
                                 _DrAllData("Qty") = CType(AllDataRpt.Items(j).FindControl("hidAQty"), HtmlInputHidden).Value
                                 _DrAllData("Loose") = CType(AllDataRpt.Items(j).FindControl("hidALoose"), HtmlInputHidden).Value
                                 _DrAllData("BatchNo") = CType(AllDataRpt.Items(j).FindControl("hidABatchNo"), HtmlInputHidden).Value
-                                _DrAllData("PRate") = CType(AllDataRpt.Items(j).FindControl("hidAPRate"), HtmlInputHidden).Value
+                                _DrAllData("PRate") = CType(AllDataRpt.Items(j).FindControl("hidAprate"), HtmlInputHidden).Value
                                 _DrAllData("Amount") = CType(AllDataRpt.Items(j).FindControl("hidAAmount"), HtmlInputHidden).Value
                                 _DrAllData("ExpDate") = CType(AllDataRpt.Items(j).FindControl("hidAExpDate"), HtmlInputHidden).Value
                                 _DrAllData("PurType") = CType(AllDataRpt.Items(j).FindControl("hidAPurType"), HtmlInputHidden).Value
                                 _DrAllData("MrpType") = CType(AllDataRpt.Items(j).FindControl("hidAMrpType"), HtmlInputHidden).Value
                                 _DrAllData("Mrp") = CType(AllDataRpt.Items(j).FindControl("hidAMrp"), HtmlInputHidden).Value
-                                _DrAllData("ActMrp") = CType(AllDataRpt.Items(j).FindControl("hidAActMrp"), HtmlInputHidden).Value
+                                _DrAllData("ActMrp") = CType(AllDataRpt.Items(j).FindControl("hidAActmrp"), HtmlInputHidden).Value
                                 _DrAllData("OriginalMrp") = CType(AllDataRpt.Items(j).FindControl("hidOriginalMrp"), HtmlInputHidden).Value
                                 _DrAllData("Strip") = CType(AllDataRpt.Items(j).FindControl("hidAStrip"), HtmlInputHidden).Value
                                 _DrAllData("Stockable") = CType(AllDataRpt.Items(j).FindControl("hidAStockable"), HtmlInputHidden).Value
@@ -224,13 +234,13 @@ Partial Class NS_IssuetoPatientDup
                                 _DrAllData("Qty") = CType(AllDataRpt.Items(j).FindControl("hidAQty"), HtmlInputHidden).Value
                                 _DrAllData("Loose") = CType(AllDataRpt.Items(j).FindControl("hidALoose"), HtmlInputHidden).Value
                                 _DrAllData("BatchNo") = CType(AllDataRpt.Items(j).FindControl("hidABatchNo"), HtmlInputHidden).Value
-                                _DrAllData("PRate") = CType(AllDataRpt.Items(j).FindControl("hidAPRate"), HtmlInputHidden).Value
+                                _DrAllData("PRate") = CType(AllDataRpt.Items(j).FindControl("hidAprate"), HtmlInputHidden).Value
                                 _DrAllData("Amount") = CType(AllDataRpt.Items(j).FindControl("hidAAmount"), HtmlInputHidden).Value
                                 _DrAllData("ExpDate") = CType(AllDataRpt.Items(j).FindControl("hidAExpDate"), HtmlInputHidden).Value
                                 _DrAllData("PurType") = CType(AllDataRpt.Items(j).FindControl("hidAPurType"), HtmlInputHidden).Value
                                 _DrAllData("MrpType") = CType(AllDataRpt.Items(j).FindControl("hidAMrpType"), HtmlInputHidden).Value
                                 _DrAllData("Mrp") = CType(AllDataRpt.Items(j).FindControl("hidAMrp"), HtmlInputHidden).Value
-                                _DrAllData("ActMrp") = CType(AllDataRpt.Items(j).FindControl("hidAActMrp"), HtmlInputHidden).Value
+                                _DrAllData("ActMrp") = CType(AllDataRpt.Items(j).FindControl("hidAActmrp"), HtmlInputHidden).Value
                                 _DrAllData("OriginalMrp") = CType(AllDataRpt.Items(j).FindControl("hidOriginalMrp"), HtmlInputHidden).Value
                                 _DrAllData("Strip") = CType(AllDataRpt.Items(j).FindControl("hidAStrip"), HtmlInputHidden).Value
                                 _DrAllData("Stockable") = CType(AllDataRpt.Items(j).FindControl("hidAStockable"), HtmlInputHidden).Value
@@ -572,7 +582,7 @@ Partial Class NS_IssuetoPatientDup
                         CType(GetUpdateRpt.FindControl("hidFootScheme"), HtmlInputHidden).Value = CType(RptMedicine.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("txtTaxDesc"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidTaxDesc"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("txtTaxPer"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidTaxPer"), HtmlInputHidden).Value
-                        CType(GetUpdateRpt.FindControl("txtCessper"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
+                        CType(GetUpdateRpt.FindControl("txtCessPer"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("hidCessper"), HtmlInputHidden).Value = CType(RptMedicine.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("txtTaxAmount"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidTaxAmount"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("txtCessAmount"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidCessAmount"), HtmlInputHidden).Value
@@ -616,7 +626,7 @@ Partial Class NS_IssuetoPatientDup
                             DrRpt("BQty") = CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
                             DrRpt("BLoose") = CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
                             DrRpt("BatchCode") = CType(GetRptChild.Items(k).FindControl("hidABatchNo"), HtmlInputHidden).Value
-                            DrRpt("BPRate") = CType(GetRptChild.Items(k).FindControl("hidAPRate"), HtmlInputHidden).Value
+                            DrRpt("BPRate") = CType(GetRptChild.Items(k).FindControl("hidAprate"), HtmlInputHidden).Value
                             DrRpt("BAmount") = CType(GetRptChild.Items(k).FindControl("hidAAmount"), HtmlInputHidden).Value
                             DrRpt("BExpDate") = CType(GetRptChild.Items(k).FindControl("hidAExpDate"), HtmlInputHidden).Value
                             DrRpt("BPurType") = CType(GetRptChild.Items(k).FindControl("hidAPurType"), HtmlInputHidden).Value
@@ -670,7 +680,7 @@ Partial Class NS_IssuetoPatientDup
                             End If
 
                             DrRpt("BAmount") = Math.Round(AmountVal + aAmountVal - CType(GetRptChild.Items(k).FindControl("hidADisc"), HtmlInputHidden).Value, Convert.ToInt32(decimalCount))
-                            DrRpt("BMrp") = CType(GetRptChild.Items(k).FindControl("hidAActMrp"), HtmlInputHidden).Value
+                            DrRpt("BMrp") = CType(GetRptChild.Items(k).FindControl("hidAActmrp"), HtmlInputHidden).Value
                             DrRpt("BOrgMrp") = CType(GetRptChild.Items(k).FindControl("hidOriginalMrp"), HtmlInputHidden).Value
                             DrRpt("BStrip") = CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value
                             DrRpt("BStockable") = CType(GetRptChild.Items(k).FindControl("hidAStockable"), HtmlInputHidden).Value
@@ -733,7 +743,7 @@ Partial Class NS_IssuetoPatientDup
                 CType(GetIniControls.FindControl("txtTaxAmount"), HtmlInputText).Value = ""
                 CType(GetIniControls.FindControl("txtCessAmount"), HtmlInputText).Value = ""
                 CType(GetIniControls.FindControl("txtTaxPer"), HtmlInputText).Value = ""
-                CType(GetIniControls.FindControl("txtCessper"), HtmlInputText).Value = ""
+                CType(GetIniControls.FindControl("txtCessPer"), HtmlInputText).Value = ""
                 CType(GetIniControls.FindControl("hidTaxCode"), HtmlInputHidden).Value = ""
                 CType(GetIniControls.FindControl("hidTaxDesc"), HtmlInputHidden).Value = ""
                 CType(GetIniControls.FindControl("hidTaxAmount"), HtmlInputHidden).Value = ""
@@ -837,13 +847,13 @@ Partial Class NS_IssuetoPatientDup
                         _DrAllData("Qty") = CType(GetRptChild.Items(j).FindControl("hidAQty"), HtmlInputHidden).Value
                         _DrAllData("Loose") = CType(GetRptChild.Items(j).FindControl("hidALoose"), HtmlInputHidden).Value
                         _DrAllData("BatchNo") = CType(GetRptChild.Items(j).FindControl("hidABatchNo"), HtmlInputHidden).Value
-                        _DrAllData("PRate") = CType(GetRptChild.Items(j).FindControl("hidAPRate"), HtmlInputHidden).Value
+                        _DrAllData("PRate") = CType(GetRptChild.Items(j).FindControl("hidAprate"), HtmlInputHidden).Value
                         _DrAllData("Amount") = CType(GetRptChild.Items(j).FindControl("hidAAmount"), HtmlInputHidden).Value
                         _DrAllData("ExpDate") = CType(GetRptChild.Items(j).FindControl("hidAExpDate"), HtmlInputHidden).Value
                         _DrAllData("PurType") = CType(GetRptChild.Items(j).FindControl("hidAPurType"), HtmlInputHidden).Value
                         _DrAllData("MrpType") = CType(GetRptChild.Items(j).FindControl("hidAMrpType"), HtmlInputHidden).Value
                         _DrAllData("Mrp") = CType(GetRptChild.Items(j).FindControl("hidAMrp"), HtmlInputHidden).Value
-                        _DrAllData("ActMrp") = CType(GetRptChild.Items(j).FindControl("hidAActMrp"), HtmlInputHidden).Value
+                        _DrAllData("ActMrp") = CType(GetRptChild.Items(j).FindControl("hidAActmrp"), HtmlInputHidden).Value
                         _DrAllData("OriginalMrp") = CType(GetRptChild.Items(j).FindControl("hidOriginalMrp"), HtmlInputHidden).Value
                         _DrAllData("Strip") = CType(GetRptChild.Items(j).FindControl("hidAStrip"), HtmlInputHidden).Value
                         _DrAllData("Stockable") = CType(GetRptChild.Items(j).FindControl("hidAStockable"), HtmlInputHidden).Value

@@ -14,6 +14,37 @@ Imports Newtonsoft.Json
 Partial Class NS_IssuetoPatientDup
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
+
+    ''' <summary>The lookups of the page's inputs: the rows found, as JSON, for the page's script.</summary>
+    <WebMethod()>
+    Public Shared Function SearchMedicine(prefix As String, outlet As String) As String
+        Return JsonConvert.SerializeObject(New DepartmentIssueBLL().SearchMedicine(prefix, outlet))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function SearchTax(prefix As String) As String
+        Return JsonConvert.SerializeObject(New IPIssuetoPatientsBLL().SearchTax(prefix))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function SearchDoctor(prefix As String) As String
+        Return JsonConvert.SerializeObject(New IPConsultBLL().SearchDoctor(prefix))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function SearchDiscountAuthority(prefix As String) As String
+        Return JsonConvert.SerializeObject(New NurseStationBLL().SearchDiscountAuthority(prefix))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function SearchDiscountCategory(prefix As String) As String
+        Return JsonConvert.SerializeObject(New NurseStationBLL().SearchDiscountCategory(prefix))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function SearchSurgery(prefix As String) As String
+        Return JsonConvert.SerializeObject(New IPConsultBLL().SearchSurgery(prefix))
+    End Function
     Private Sub FillData(ReqNo As String, Imno As String, Dic As Dictionary(Of String, String))
         Dim genfunc As New GenFunction
         Try

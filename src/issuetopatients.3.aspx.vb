@@ -8,7 +8,7 @@ Imports System.Web.UI.WebControls
 Partial Public Class NS_IssuetoPatientDup
     Inherits System.Web.UI.Page
 
-    Protected Sub btndummy_Click(sender As Object, e As System.EventArgs)
+    Protected Sub btndummy_Click(sender As Object, e As System.EventArgs) Handles btndummy.Click
         Dim objIppt As IPIssuetoPatientsBLL
         Dim objDeptissue As New DepartmentIssueBLL
         objIppt = New IPIssuetoPatientsBLL
@@ -73,7 +73,7 @@ Partial Public Class NS_IssuetoPatientDup
         Dim Discount As String = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("TxtDiscount"), HtmlInputText).Value
         Breakable = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidbreakableQty"), HtmlInputHidden).Value
         Dim hsnPerunit As String = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtTaxPer"), HtmlInputText).Value.Trim()
-        currentInvDoc = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtCessper"), HtmlInputText).Value.Trim()
+        currentInvDoc = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtCessPer"), HtmlInputText).Value.Trim()
         hsnPerunitBreaking = Convert.ToDecimal(IIf(Breakable = "" Or Breakable = "0", 1, Breakable))
         Try
             Dim salesTaxpercent As Decimal = 0
@@ -117,7 +117,7 @@ Partial Public Class NS_IssuetoPatientDup
                             If hdntaxChanged.Value = "Y" Then
                                 actTax = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidTaxCode"), HtmlInputHidden).Value.Trim()
                                 salesTaxpercent = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtTaxPer"), HtmlInputText).Value.Trim()
-                                salesCessper = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtCessper"), HtmlInputText).Value.Trim()
+                                salesCessper = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtCessPer"), HtmlInputText).Value.Trim()
                             Else
                                 actTax = rowNum("TX_CODE").ToString()
                                 salesTaxpercent = rowNum("TXN_SALPER").ToString()

@@ -11,7 +11,7 @@ Partial Class NS_IssuetoPatientDup
     Protected WithEvents txtsalestax As System.Web.UI.HtmlControls.HtmlInputText
     Protected WithEvents txtfinalamt As System.Web.UI.HtmlControls.HtmlInputText
 
-    Protected Sub BtnRedraw_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Protected Sub BtnRedraw_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRedraw.Click
         Try
             ClearElements()
             FillBatchRepeater()
@@ -205,7 +205,7 @@ Partial Class NS_IssuetoPatientDup
         End Try
     End Sub
 
-    Protected Sub btDeleteBillDetl_ServerClick(sender As Object, e As EventArgs)
+    Protected Sub btDeleteBillDetl_ServerClick(sender As Object, e As EventArgs) Handles btDeleteBillDetl.ServerClick
 
 
         Dim ObjIpDis As New Cylaza.Mediware.CAS.Domain.IPDischargeBLL
@@ -221,14 +221,14 @@ Partial Class NS_IssuetoPatientDup
 
     End Sub
 
-    Protected Sub LoadPatient_Click(sender As Object, e As EventArgs)
+    Protected Sub LoadPatient_Click(sender As Object, e As EventArgs) Handles LoadPatient.Click
         'Load Patient Info Based on inpatient number 
         FillPatientInfo()
 
     End Sub
 
 
-    Protected Sub BtnView_Click(sender As Object, e As EventArgs)
+    Protected Sub BtnView_Click(sender As Object, e As EventArgs) Handles BtnView.Click
         If BtnView.Text = "View Previous" Then
             RptMasterData.Visible = True
             FillMasterRepeater()

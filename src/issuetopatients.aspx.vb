@@ -135,6 +135,52 @@ Partial Public Class NS_IssuetoPatientDup
     End Sub
 
 
+    ''' <summary>
+    ''' Binds RptMedicine to no rows, with the columns its item template binds, so that its header
+    ''' and entry footer render.
+    ''' </summary>
+    Private Sub FillRepeater()
+        Dim dt As New DataTable()
+        For Each column As String In {"Slno", "MedDesc", "MedCode", "Qty", "Loose", "Removed", "Breakable", "BreakableQty", "Discount", "DiscountPer",
+                                      "Coper", "CopayAmt", "Stockable", "BatchRqd", "TotalAmount", "MedTax", "MedCess", "BmcSlno", "DocType", "ItemSlno",
+                                      "DocNo", "ItemRefund", "Scheme", "GST", "TaxDesc", "TaxPer", "Cessper", "TaxAmount", "PatPayTax", "CusPayTax",
+                                      "CessCh", "CessCr", "TaxCode", "ActTaxcode", "CessAmount", "ou_code"}
+            dt.Columns.Add(column)
+        Next
+        RptMedicine.DataSource = dt
+        RptMedicine.DataBind()
+    End Sub
+
+    ''' <summary>Empties the batch list.</summary>
+    Private Sub FillBatchRepeater()
+        Dim dt As New DataTable()
+        For Each column As String In {"MedCode", "BatchCode", "BExpDate", "BQty", "BActQty", "BLoose", "BDisc", "BType", "BMrp", "BOrgMrp", "BAmount",
+                                      "BPRate", "BPurType", "BMrpType", "BStrip", "BStockable", "BBatchRod", "BQoH", "BSUCode", "BItnPack", "BTxCode",
+                                      "BActTxCode", "BTxSlaper", "BCessper", "BDocDt", "BDocNo", "BDocType", "BItcSlno", "BActLoose", "TaxAmountVal",
+                                      "CessAmountVal"}
+            dt.Columns.Add(column)
+        Next
+        RptBatchDet.DataSource = dt
+        RptBatchDet.DataBind()
+    End Sub
+
+    ''' <summary>
+    ''' Clears the entry: the totals and what they were before an edit, the modes, the earlier
+    ''' issue's numbers, the discount authority and category; the patient stays.
+    ''' </summary>
+    Private Sub ClearElements()
+        For Each total As HtmlInputText In {txtgrosssales, txtdiscount, txtnetsales, txtsalestax, txtcess, txtfinalamt, txtnoninsured, txtcopayment,
+                                            txtpatpayable, txtcredit, PatPayTax, CusPayTax, txtCessCh, txtCessCr, totPatPayAmount, totCusPayAmount}
+            total.Value = "0.00"
+        Next
+        For Each field As HtmlInputHidden In {hidPrevGross, hidPrevDiscount, hidPrevSaletax, hdnMode, hdnActionState, hidprevReqNo, hidPrevBmNo, hidDisAuth,
+                                              hdnDisCategCode, hidEditTax, hidEditCess}
+            field.Value = ""
+        Next
+        txtDisAuthority.Value = ""
+        txtDisCateg.Value = ""
+    End Sub
+
     Private Sub ShowMessage(ByVal sMessage As String, Optional ByVal bAutoHide As Boolean = True)
 
         ' This local instance shadows the _genFun field.

@@ -151,6 +151,22 @@ Partial Public Class NS_IssuetoPatientDup
 
     End Sub
 
+    ''' <summary>The outlet's issue counter and the settings of the outlet the page reads.</summary>
+    Private Sub LoadInpatientInfo()
+        Dim outlet As String = If(Request("EntryFrom") = "CA", Session("CAPHOuCode"), Session("OutletCode"))
+        Dim counter As DataTable = _issuetoPatBll.GetIssueCounter(outlet)
+        hidPC_CNTRCODE.Value = If(counter.Rows.Count > 0, counter.Rows(0)("PC_CNTRCODE"), "")
+        Dim outletParam As NurseStationDto = New NurseStationBLL().GetNurseParam(outlet)
+        hidAllowTax.Value = outletParam.AllowTax
+        hdnLooseQtyOnly.Value = outletParam.LooseQtyOnly
+    End Sub
+
+    ''' <summary>The signed-in user's right to cancel issues: Y or N.</summary>
+    Private Sub LoadSpecificRights()
+        Dim rights As DataTable = New SettingsBLL().GetSpecificRights(Session("UserCode"))
+        hdnCancelRight.Value = If(rights.Rows.Count > 0, rights.Rows(0)("CancelRight"), "N")
+    End Sub
+
 #End Region
 
 

@@ -40,7 +40,7 @@ Partial Class ns_issuetopatients_aspx
         ' resolution uses.
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ' Every row gets a control with this same ID. The RepeaterItem is a naming container, so
         ' the rendered id and the posted name carry a per-row prefix. Server code should find the
         ' field through the row's FindControl, and client script cannot use the bare ID.
@@ -72,7 +72,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidALoose"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control66
         __BuildControl__control66 = ctrl
@@ -99,7 +99,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidABatchNo"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control67
         __BuildControl__control67 = ctrl
@@ -126,7 +126,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAprate"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control68
         __BuildControl__control68 = ctrl
@@ -153,7 +153,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAAmount"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control69
         __BuildControl__control69 = ctrl
@@ -180,7 +180,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAExpDate"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control70
         __BuildControl__control70 = ctrl
@@ -208,7 +208,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAPurType"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control71
         __BuildControl__control71 = ctrl
@@ -234,7 +234,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAMrpType"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control72
         __BuildControl__control72 = ctrl
@@ -259,7 +259,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAMrp"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control73
         __BuildControl__control73 = ctrl
@@ -285,7 +285,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ' The ID casing here, "hidAActmrp", differs from the ActMrp column name and from the other
         ' IDs. Client-side element lookups are case-sensitive, so any reference must use exactly
         ' this spelling.
@@ -312,7 +312,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidOriginalMrp"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control75
         __BuildControl__control75 = ctrl
@@ -336,7 +336,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAStrip"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control76
         __BuildControl__control76 = ctrl
@@ -361,7 +361,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAStockable"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control77
         __BuildControl__control77 = ctrl
@@ -387,7 +387,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidABatchRod"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control78
         __BuildControl__control78 = ctrl
@@ -412,7 +412,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAQoH"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control79
         __BuildControl__control79 = ctrl
@@ -438,7 +438,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidASUCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control80
         __BuildControl__control80 = ctrl
@@ -464,7 +464,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAItnPack"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control81
         __BuildControl__control81 = ctrl
@@ -490,7 +490,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidATxCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control82
         __BuildControl__control82 = ctrl
@@ -516,7 +516,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidAActTxCode"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control83
         __BuildControl__control83 = ctrl
@@ -540,7 +540,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidATxSlaper"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control84
         __BuildControl__control84 = ctrl
@@ -566,7 +566,7 @@ Partial Class ns_issuetopatients_aspx
         Dim ctrl As New System.Web.UI.HtmlControls.HtmlInputHidden
         ctrl.TemplateControl = Me
 
-        ctrl.SetAttribute("type", "hidden")
+        CType(ctrl, Global.System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidACessper"
         AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control85
         __BuildControl__control85 = ctrl

@@ -18,8 +18,7 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Sub CheckSession()
             Dim context As HttpContext = HttpContext.Current
             If context.Session Is Nothing OrElse String.IsNullOrEmpty(CStr(context.Session("UserCode"))) Then
-                context.Response.Redirect(ConfigurationManager.AppSettings("LoginUrl") & "?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl), False)
-                context.ApplicationInstance.CompleteRequest()
+                context.Response.Redirect(ConfigurationManager.AppSettings("LoginUrl") & "?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl))
             End If
         End Sub
 

@@ -18,6 +18,19 @@ Namespace Cylaza.Mediware.CAS.Domain
                 "ORDER BY s.itd_expdate, s.itc_slno", itCode, outlet)
         End Function
 
+
+        ''' <summary>The items whose name holds the text and that the outlet has stock of, with what the entry row needs.</summary>
+        Public Function SearchMedicine(prefix As String, outlet As String) As DataTable
+            Return Db.Table(
+                "SELECT i.it_code AS ""IT_CODE"", i.itc_desc AS ""ITC_DESC"", SUM(s.itn_qty) AS ""QOH"", i.mcc_stockable AS ""MCC_STOCKABLE"", " &
+                "       i.mcc_batchrqd AS ""MCC_BATCHRQD"", i.pbc_itc_breakable AS ""PBC_ITC_BREAKABLE"", i.pbn_itn_breakqty AS ""PBN_ITN_BREAKQTY"", " &
+                "       MAX(s.itn_mrp) AS ""ITN_MRP"", COALESCE(i.tx_code, '') AS ""TX_CODE"", COALESCE(t.txc_desc, '') AS ""TXC_DESC"", " &
+                "       COALESCE(t.txn_salper, 0) AS ""TXN_SALPER"", COALESCE(t.txn_cessper, 0) AS ""TXN_CESSPER"" " &
+                "FROM item i JOIN stock s ON s.it_code = i.it_code LEFT JOIN tax t ON t.tx_code = i.tx_code " &
+                "WHERE s.ou_code = @p1 AND (s.itn_qty > 0 OR s.itn_loose > 0) AND i.itc_desc ILIKE '%' || @p0 || '%' " &
+                "GROUP BY i.it_code, t.tx_code ORDER BY i.itc_desc LIMIT 20", prefix, outlet)
+        End Function
+
     End Class
 
 End Namespace

@@ -9,6 +9,17 @@ Namespace Cylaza.Mediware.CAS.Domain
                             "t.txc_desc AS ""TXC_DESC"", h.itmgst AS ""ITMGST"" FROM hospital h LEFT JOIN tax t ON t.tx_code = h.mhc_niltxcode WHERE h.ho_code = @p0", hoCode)
         End Function
 
+        ''' <summary>The outlet's issue counter and the number the next issue gets: no row when it has none.</summary>
+        Public Function GetIssueCounter(outlet As String) As DataTable
+            Return Db.Table("SELECT pc_cntrcode AS ""PC_CNTRCODE"", prefix || next_no AS ""ISSUE_NO"" FROM counter WHERE ou_code = @p0", outlet)
+        End Function
+
+        ''' <summary>The tax codes whose description holds the text.</summary>
+        Public Function SearchTax(prefix As String) As DataTable
+            Return Db.Table("SELECT tx_code AS ""TX_CODE"", txc_desc AS ""TXC_DESC"", txn_salper AS ""TXN_SALPER"", txn_cessper AS ""TXN_CESSPER"" FROM tax " &
+                            "WHERE txc_desc ILIKE '%' || @p0 || '%' ORDER BY txc_desc LIMIT 20", prefix)
+        End Function
+
         ''' <summary>The outlet's cess percent.</summary>
         Public Function GetCessAmount(outlet As String) As String
             Return CStr(If(Db.Scalar("SELECT cess_per::text FROM outlet WHERE ou_code = @p0", outlet), "0"))

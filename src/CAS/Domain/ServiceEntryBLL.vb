@@ -40,6 +40,11 @@ Namespace Cylaza.Mediware.CAS.Domain
             Return Math.Min(amount, CDbl(dt.Rows(0)("balance"))).ToString("R", CultureInfo.InvariantCulture)
         End Function
 
+        ''' <summary>The patient's latest discount limit, "" when none.</summary>
+        Public Function GetDiscountLimitNo(ptNo As String) As String
+            Return CStr(If(Db.Scalar("SELECT limit_no FROM disc_limit WHERE pt_no = @p0 ORDER BY valid_upto DESC LIMIT 1", ptNo), ""))
+        End Function
+
         ''' <summary>The discount still available under the limit, "0" when none, Nothing without a limit.</summary>
         Public Function GetAvailableDIscountBalance(limitNo As String) As String
             Dim balance As Object = Db.Scalar("SELECT limit_amt - used_amt FROM disc_limit WHERE limit_no = @p0 AND valid_upto >= current_date", limitNo)

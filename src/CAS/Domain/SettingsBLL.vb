@@ -9,6 +9,11 @@ Namespace Cylaza.Mediware.CAS.Domain
         Public Function GetHospitalSettings() As HospitalSettingsDto
             Return New HospitalSettingsDto With {.HospitalDecimal = CInt(Db.Scalar("SELECT hospital_decimal FROM hospital_settings LIMIT 1"))}
         End Function
+
+        ''' <summary>The user's rights on this page: CancelRight Y or N; no row for an unknown user.</summary>
+        Public Function GetSpecificRights(userCode As String) As DataTable
+            Return Db.Table("SELECT cancel_right AS ""CancelRight"" FROM app_user WHERE user_code = @p0", userCode)
+        End Function
     End Class
 
     Public Class HospitalDto
