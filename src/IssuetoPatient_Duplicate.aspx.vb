@@ -21,7 +21,7 @@ Partial Class NS_IssuetoPatientDup
         For Each column As String In {"MedCode", "Qty", "Loose", "BatchNo", "PRate", "Amount", "ExpDate", "PurType", "MrpType", "Mrp", "ActMrp",
                                       "OriginalMrp", "Strip", "Stockable", "BatchRod", "QoH", "SUCode", "ItnPack", "TxCode", "ActTxCode", "TxSlaper",
                                       "Cessper", "DocDt", "DocNo", "DocType", "ItcSlno", "ActQty", "ActLoose", "Disc", "Discper", "Coper", "Copayamt",
-                                      "TaxAmount", "CessAmount"}
+                                      "TaxAmount", "CessAmount", "GST"}
             _DtChildtab.Columns.Add(column)
         Next
     End Sub

@@ -284,7 +284,7 @@ Partial Class NS_IssuetoPatientDup
             Next
 
             Dim sortBatchArray As List(Of String)
-            Const _updateBatchArray As String = "IT_CODE"
+            Const _updateBatchArray As String = "MedCode"
 
 
             sortBatchArray = (From row In DtBind _

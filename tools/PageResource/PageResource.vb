@@ -5,7 +5,7 @@ Imports System.Text.RegularExpressions
 ''' <summary>
 ''' Builds the page's string resource: the static markup and script that the generated page class
 ''' writes by offset and size. The source holds one section a block, each under a line
-''' "#block OFFSET SIZE"; a section is filled with spaces to its size, at the mark "@pad@" where it
+''' "#block OFFSET SIZE" (the line break before the next one is not part of it); a section is filled with spaces to its size, at the mark "@pad@" where it
 ''' has one (a block that ends inside a script string), else at its end. The offsets must follow
 ''' each other from 0. The result goes into a Win32 .res file as resource type 101, name 101.
 ''' </summary>
@@ -24,7 +24,7 @@ Module PageResource
             If header IsNot Nothing Then
                 Dim offset As Integer = CInt(header.Groups(1).Value.Split(" "c)(0))
                 Dim size As Integer = CInt(header.Groups(1).Value.Split(" "c)(1))
-                Dim text As String = body.ToString()
+                Dim text As String = body.ToString().Substring(0, Math.Max(body.Length - 1, 0))
                 If Not text.Contains("@pad@") Then text &= "@pad@"
                 Dim padding As Integer = size - (text.Length - "@pad@".Length)
                 If offset <> resource.Length Then Return Fail($"block {offset}: the blocks before it end at {resource.Length}")

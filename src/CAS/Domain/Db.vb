@@ -4,15 +4,14 @@ Imports Npgsql
 Namespace Cylaza.Mediware.CAS.Domain
 
     ''' <summary>
-    ''' The domain layer's database: the connection string "CAS" of the application's
-    ''' configuration, else the environment variable CAS_CONNECTION. Values go in as the
+    ''' The domain layer's database: the environment variable CAS_CONNECTION where it is set,
+    ''' else the connection string "CAS" of the application's configuration. Values go in as the
     ''' parameters @p0, @p1 … in the order given.
     ''' </summary>
     Friend Module Db
 
         Function Connect() As NpgsqlConnection
-            Dim setting As ConnectionStringSettings = ConfigurationManager.ConnectionStrings("CAS")
-            Dim conn As New NpgsqlConnection(If(setting Is Nothing, Environment.GetEnvironmentVariable("CAS_CONNECTION"), setting.ConnectionString))
+            Dim conn As New NpgsqlConnection(If(Environment.GetEnvironmentVariable("CAS_CONNECTION"), ConfigurationManager.ConnectionStrings("CAS").ConnectionString))
             conn.Open()
             Return conn
         End Function
