@@ -47,7 +47,7 @@ Namespace Cylaza.Mediware.CAS.Domain
 
         ''' <summary>The discount still available under the limit, "0" when none, Nothing without a limit.</summary>
         Public Function GetAvailableDIscountBalance(limitNo As String) As String
-            Dim balance As Object = Db.Scalar("SELECT limit_amt - used_amt FROM disc_limit WHERE limit_no = @p0 AND valid_upto >= current_date", limitNo)
+            Dim balance As Object = Db.Scalar("SELECT limit_amt - used_amt FROM disc_limit WHERE limit_no = @p0", limitNo)
             If balance Is Nothing Then Return Nothing
             If CDec(balance) <= 0 Then Return "0"
             Return "Available discount balance : " & CDec(balance).ToString("0.00", CultureInfo.InvariantCulture)
