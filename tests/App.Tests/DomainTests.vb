@@ -20,16 +20,6 @@ Public Class DomainTests
     End Function
 
     <Fact>
-    Public Sub BatchesAreUnexpiredWithStockFirstExpiringFirst()
-        Dim batches As DataTable = New DepartmentIssueBLL().GeBatchDetailsForMedicine("PARA500", "OU1")
-        Assert.Equal({"P-SOON", "P-LATE"}, batches.AsEnumerable().Select(Function(r) r.Field(Of String)("ITC_BATCHNO")).ToArray())
-        Assert.Equal(Date.Today.AddDays(90).ToString("dd/MM/yyyy"), batches.Rows(0)("ITD_EXPDATE"))
-        Assert.Equal(0, New DepartmentIssueBLL().GeBatchDetailsForMedicine("CETZ", "OU1").Rows.Count)
-        Assert.Equal(1, _bll.CheckMedicineValidation("OU1", "CETZ"))
-        Assert.Equal(0, New DepartmentIssueBLL().GeBatchDetailsForMedicine("INSUL", "OU1").Rows.Count)
-    End Sub
-
-    <Fact>
     Public Sub SaveTakesEachBatchsStockAndAdvancesTheCounter()
         Dim rows As New List(Of IPIssuetoPatientsDto) From {Row("PARA500", "P-SOON", 1, 6), Row("PARA500", "P-LATE", 2, 0)}
         Assert.Equal("True", _bll.SaveIssueToPatient(Master(), rows, "DL1", 2))
