@@ -31,4 +31,9 @@ Public MustInherit Class DatabaseTest
         End Using
     End Function
 
+    ''' <summary>A stock batch's quantity and loose units, as "qty/loose".</summary>
+    Protected Shared Function Stock(batch As String) As String
+        Return CStr(Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = '" & batch & "'"))
+    End Function
+
 End Class

@@ -4,10 +4,6 @@ Public Class DomainTests
 
     Private ReadOnly _bll As New IPIssuetoPatientsBLL()
 
-    Private Shared Function Stock(batch As String) As String
-        Return CStr(Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = '" & batch & "'"))
-    End Function
-
     Private Shared Function Master() As IPIssuetoPatientsDto
         Return New IPIssuetoPatientsDto With {.BM_NO = "IP1001", .OU_CODE = "OU1", .PC_CNTRCODE = "C1", .MultiHospitalCode = "H1", .BMD_DATE = Date.Now,
             .IP_NO = "IP1001", .PT_NO = "PT1001", .DO_CODE = "D1", .UserCode = "U1", .BMN_GRAMT = 60, .BMN_NETAMT = 60}

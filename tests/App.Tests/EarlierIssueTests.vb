@@ -41,8 +41,8 @@ Public Class EarlierIssueTests
         Assert.Equal("R", Page.Value("hidRemovedMode"))
         Save(New Dictionary(Of String, String) From {{"hfreason", "Issued to the wrong patient"}})
         Assert.Contains("ShowError('Info','Data deleted successfully. ')", Page.Scripts())
-        Assert.Equal("5/4", Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = 'P-SOON'"))
-        Assert.Equal("20/0", Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = 'P-LATE'"))
+        Assert.Equal("5/4", Stock("P-SOON"))
+        Assert.Equal("20/0", Stock("P-LATE"))
         Assert.Equal("Y Issued to the wrong patient", Value("SELECT bmc_cancel || ' ' || can_reason FROM issue_master WHERE bm_no = 'IP1001'"))
     End Sub
 
@@ -73,7 +73,7 @@ Public Class EarlierIssueTests
         Page.Click(Rows()(1) & "ImgDelete")
         Save()
         Assert.Contains("Data deleted successfully", Page.Scripts())
-        Assert.Equal("61/0", Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = 'V-1'"))
+        Assert.Equal("61/0", Stock("V-1"))
         Assert.Equal("Y", Value("SELECT bdc_cancel FROM issue_detail WHERE it_code = 'VITC'"))
         Page.Click("BtnView")
         ClickIssue("ImgView", "IP0903")

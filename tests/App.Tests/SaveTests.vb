@@ -4,10 +4,6 @@ Imports System.Globalization
 Public Class SaveTests
     Inherits IssueTest
 
-    Private Shared Function Stock(batch As String) As String
-        Return CStr(Value("SELECT itn_qty || '/' || itn_loose FROM stock WHERE itc_batchno = '" & batch & "'"))
-    End Function
-
     <Fact>
     Public Sub ASavedIssueIsStoredTakesTheStockAndShowsTheNextNumber()
         Choose("PARA500", "7")
