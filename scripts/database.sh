@@ -8,7 +8,8 @@ port=${CAS_DB_PORT:-5432}
 name=${CAS_DB_NAME:-cas}
 version=$(ls /usr/lib/postgresql | sort -n | tail -1)
 pg_lsclusters -h | grep -q "^$version main" || pg_createcluster "$version" main >/dev/null
-pg_conftool -s "$version" main set listen_addresses 127.0.0.1
+# pg_conftool would write 127.0.0.1 unquoted, which PostgreSQL cannot read.
+sed -i "s/^#\?listen_addresses\s*=.*/listen_addresses = '127.0.0.1'/" "/etc/postgresql/$version/main/postgresql.conf"
 pg_conftool -s "$version" main set port "$port"
 pg_ctlcluster "$version" main status >/dev/null 2>&1 || pg_ctlcluster "$version" main start
 as_postgres() { su postgres -c "psql -p $port -qtAX -v ON_ERROR_STOP=1 -c \"$1\""; }
