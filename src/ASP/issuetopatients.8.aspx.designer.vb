@@ -44,6 +44,7 @@ Partial Public Class ns_issuetopatients_aspx
         ctrl.CssClass = "NewButton"
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "height: 30px;" & vbCrLf & "                            width: 100px;")
         ctrl.UseSubmitBehavior = False
+        ctrl.OnClientClick = "return SaveIssue();"
         result = ctrl
         Return result
     End Function

@@ -1,4 +1,6 @@
 Imports System.Globalization
+Imports System.Text.RegularExpressions
+Imports System.Web
 
 ''' <summary>Saving the issue (job 8): stored, stock taken, next number; its refusals; the GST split.</summary>
 Public Class SaveTests
@@ -46,7 +48,9 @@ Public Class SaveTests
         Assert.Equal("ContinueSave", Page.Value("hdnActionState"))
         Page.Click("MsgButton")
         Assert.Contains("$('#btSave').trigger('click');", Page.Scripts())
-        Save()
+        ' The browser runs btSave's onclick as rendered: SaveIssue() posts btDeleteBillDetl, else its own postback.
+        Dim onclick As String = HttpUtility.HtmlDecode(Regex.Match(Page.Html, "<input[^>]*onclick=""([^""]*)""[^>]*id=""btSave""").Groups(1).Value)
+        If onclick.StartsWith("return SaveIssue();") Then Save() Else Page.PostBack(Regex.Match(onclick, "__doPostBack\('([^']*)'").Groups(1).Value)
         Assert.Contains("ShowError('Info','Data saved successfully. ')", Page.Scripts())
     End Sub
 
