@@ -11,7 +11,12 @@ pg_lsclusters -h | grep -q "^$version main" || pg_createcluster "$version" main 
 # pg_conftool would write 127.0.0.1 unquoted, which PostgreSQL cannot read.
 sed -i "s/^#\?listen_addresses\s*=.*/listen_addresses = '127.0.0.1'/" "/etc/postgresql/$version/main/postgresql.conf"
 pg_conftool -s "$version" main set port "$port"
-pg_ctlcluster "$version" main status >/dev/null 2>&1 || pg_ctlcluster "$version" main start
+# A server killed with the machine still counts as running until it is reaped: start it until it answers.
+for try in $(seq 15); do
+    pg_isready -q -h 127.0.0.1 -p "$port" && break
+    pg_ctlcluster "$version" main status >/dev/null 2>&1 || pg_ctlcluster "$version" main start || true
+    sleep 1
+done
 as_postgres() { su postgres -c "psql -p $port -qtAX -v ON_ERROR_STOP=1 -c \"$1\""; }
 [ "$(as_postgres "SELECT 1 FROM pg_roles WHERE rolname = 'cas'")" = 1 ] || as_postgres "CREATE ROLE cas LOGIN CREATEDB PASSWORD 'cas'"
 [ "$(as_postgres "SELECT 1 FROM pg_database WHERE datname = '$name'")" = 1 ] || as_postgres "CREATE DATABASE $name OWNER cas"
