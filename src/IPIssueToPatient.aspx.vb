@@ -210,11 +210,11 @@ Partial Class NS_IssuetoPatientDup
                                 _genFun.ConvertToDate(CType(rpBatch.Items(k).FindControl("hidADocDt"), HtmlInputHidden).Value, bl.ITD_DOCDT, "dd/MM/yyyy")
                                 bl.ITC_DOCTYPE = CType(rpBatch.Items(k).FindControl("hidADocType"), HtmlInputHidden).Value
                                 bl.ITN_PRATE = CDec(Val(CType(rpBatch.Items(k).FindControl("hidAprate"), HtmlInputHidden).Value))
-                                bl.ITN_STRIP = CType(CType(rpBatch.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value, Integer)
+                                bl.ITN_STRIP = Val(CType(rpBatch.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value)
                                 bl.BDC_CANCEL = "N"
                                 bl.ITC_SLNO = CType(rpBatch.Items(k).FindControl("hidAItcSlno"), HtmlInputHidden).Value
                                 bl.SU_CODE = CType(rpBatch.Items(k).FindControl("hidASUCode"), HtmlInputHidden).Value
-                                bl.ITN_PACK = CType(CType(rpBatch.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value, Integer)
+                                bl.ITN_PACK = Val(CType(rpBatch.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value)
                                 If (strmhcGST = "V" Or strmhcGST = "Y") Then
                                     If (hfGSTTIpPatient.Value = "N") Then
                                         bl.TX_CODE = hdnmhcNillTaxCode.Value
@@ -277,7 +277,7 @@ Partial Class NS_IssuetoPatientDup
 
                                 If hidMhcGst.Value = "Y" Then
                                     mTax = Truncate(mTax * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                                    If (mTax * (10 ^ decimalCount)) Mod 2 <> 0 Then
+                                    If Math.Round(mTax * (10 ^ decimalCount)) Mod 2 <> 0 Then
                                         mTax = mTax + (1 / (10 ^ decimalCount))
                                     End If
                                     bl.BMN_SALETAX = CDec(mTax)
@@ -301,8 +301,8 @@ Partial Class NS_IssuetoPatientDup
                                     Dim cgstPer As Decimal
                                     Dim sgstPer As Decimal
                                     dtGstItemTaxs = _issuetoPatBll.GetGstItemDetails(bl.IT_CODE)
-                                    oCgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_CGSTPER")), "", dtGstItemTaxs.Rows(0)("ITN_CGSTPER"))
-                                    oSgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_SGSTPER")), "", dtGstItemTaxs.Rows(0)("ITN_SGSTPER"))
+                                    oCgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_CGSTPER")), 0, dtGstItemTaxs.Rows(0)("ITN_CGSTPER"))
+                                    oSgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_SGSTPER")), 0, dtGstItemTaxs.Rows(0)("ITN_SGSTPER"))
                                     If oCgst <> 0 And oSgst <> 0 Then
                                         bl.BMC_cgstPer = ((bl.TXN_SALPER * oCgst) / 100)
                                         bl.BMC_sgstPer = ((bl.TXN_SALPER * oSgst) / 100)
@@ -392,10 +392,10 @@ Partial Class NS_IssuetoPatientDup
                     Dim dblNETAmount As Double = CDbl(masRows.Sum(Function(p) p.BDN_AMOUNT))
                     Dim dblTaxAmount As Double = CDbl(masRows.Sum(Function(p) p.BMN_DISAMT))
                     Dim dblTotalAmount As Double = dblNETAmount - dblTaxAmount
-                    Dim mGross As Double = CDbl(masRows.Where(Function(p) p.BMC_CANCEL = "N").Sum(Function(p) p.BDN_TOTAMOUNT))
+                    Dim mGross As Double = CDbl(masRows.Where(Function(p) p.BDC_CANCEL = "N").Sum(Function(p) p.BDN_TOTAMOUNT))
 
-                    blMaster.BMN_GRAMT = Math.Round(dblNETAmount, Convert.ToInt32(decimalCount))
-                    blMaster.BMN_NETAMT = Math.Round(dblTotalAmount, Convert.ToInt32(decimalCount))
+                    blMaster.BMN_GRAMT = Math.Round(mGross, Convert.ToInt32(decimalCount))
+                    blMaster.BMN_NETAMT = Math.Round(dblNETAmount, Convert.ToInt32(decimalCount))
                     blMaster.BMN_DISAMT = Math.Round(dblTaxAmount, Convert.ToInt32(decimalCount))
                     blMaster.BMC_totTaxsplit1Ch = CDec(mSplittax1Amt)
                     blMaster.BMC_totTaxsplit1Cr = CDec(mSplittax2Amt)
@@ -460,7 +460,7 @@ Partial Class NS_IssuetoPatientDup
                             FillPatientInfo()
                         End If
                     Else
-                        _genFun.RunScript(Me, "ShowError('Info','Nothing to save. ')", False)
+                        _genFun.RunScript(Me, "ShowError('Info','" & If(String.IsNullOrEmpty(intReturnValue), "Nothing to save. ", intReturnValue) & "')", False)
                     End If
                 End If
             Else
@@ -584,6 +584,8 @@ Partial Class NS_IssuetoPatientDup
             If Not IsNothing(ex.InnerException) Then
                 If ex.InnerException.Message = "Validation" Then
                     _genFun.RunScript(Me, "ShowError('Warning','" & ex.Message & "');", True)
+                Else
+                    RunScript("ShowError('Error','" & ex.Message.Replace("'", "") & "')", False)
                 End If
             Else
                 Dim exMessage As String = ex.Message.Replace("'", "")

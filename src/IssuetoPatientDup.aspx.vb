@@ -70,7 +70,7 @@ Partial Public Class NS_IssuetoPatientDup
                         NurseStationDto = NurseBLL.GetNurseParam(Session("OutletCode").ToString.Trim())
                     End If
                     If NurseStationDto.BlockBillAfterverify = True Then
-                        If Not IsDBNull(dt.Rows(0)("IPD_VERIFIEDUPTO")) Then
+                        If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)("IPD_VERIFIEDUPTO")) Then
                             Dim vdate As Date
                             vdate = dt.Rows(0)("IPD_VERIFIEDUPTO")
                             ' The comparison is inclusive. If verification ran up to 10/03/2024

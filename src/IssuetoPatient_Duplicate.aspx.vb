@@ -252,8 +252,6 @@ Partial Class NS_IssuetoPatientDup
                                 _DrAllData("ActTxCode") = CType(AllDataRpt.Items(j).FindControl("hidAActTxCode"), HtmlInputHidden).Value
                                 _DrAllData("TxSlaper") = CType(AllDataRpt.Items(j).FindControl("hidATxSlaper"), HtmlInputHidden).Value
                                 _DrAllData("Cessper") = CType(AllDataRpt.Items(j).FindControl("hidACessper"), HtmlInputHidden).Value
-                                hidSalesTax.Value = CType(AllDataRpt.Items(j).FindControl("hidATxSlaper"), HtmlInputHidden).Value
-                                hidSalesCess.Value = CType(AllDataRpt.Items(j).FindControl("hidACessper"), HtmlInputHidden).Value
                                 _DrAllData("DocDt") = CType(AllDataRpt.Items(j).FindControl("hidADocDt"), HtmlInputHidden).Value
                                 _DrAllData("DocNo") = CType(AllDataRpt.Items(j).FindControl("hidADocNo"), HtmlInputHidden).Value
                                 _DrAllData("DocType") = CType(AllDataRpt.Items(j).FindControl("hidADocType"), HtmlInputHidden).Value
@@ -381,11 +379,11 @@ Partial Class NS_IssuetoPatientDup
                         If Type = "" Then
                             Type = "N"
                         End If
-                        acalVat = CType(IIf(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value)), Double)
+                        acalVat = CType(If(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value)), Double)
                         If (acalVat = 0) Then
                             acalVat = 1
                         End If
-                        BVAT = CType(IIf(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value)), Double)
+                        BVAT = CType(If(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value)), Double)
                         If (BVAT = 0) Then
                             BVAT = 1
                         End If
@@ -458,7 +456,7 @@ Partial Class NS_IssuetoPatientDup
                 Dim DV As New DataView(_DtChildtab)
                 Dim sumQty() As DataRow = DV.ToTable(False, "Qty").Select()
                 Dim sumAmount() As DataRow = DV.ToTable(False, "Amount").Select()
-                Dim GetQty As Double = Convert.ToDouble(sumQty.Sum(Function(x) CInt(x("Qty"))))
+                Dim GetQty As Double = Convert.ToDouble(sumQty.Sum(Function(x) Val(x("Qty"))))
                 Dim GetAmt As Double = Convert.ToDouble(sumAmount.Sum(Function(x) CDbl(x("Amount"))))
                 Dr("TotalAmount") = Math.Round(GetAmt, Convert.ToInt32(decimalCount))
                 RptMedicine.DataSource = DtFooterrepeatr
@@ -499,6 +497,7 @@ Partial Class NS_IssuetoPatientDup
                     _Dr1("Coper") = _DrChild("Coper")
                     _Dr1("Copayamt") = _DrChild("Copayamt")
                     _Dr1("TaxAmount") = _DrChild("TaxAmount")
+                    _Dr1("CessAmount") = _DrChild("CessAmount")
                     DtAllData.Rows.Add(_Dr1)
                 Next
 
@@ -639,7 +638,7 @@ Partial Class NS_IssuetoPatientDup
                                 DrRpt("BType") = "Box"
                             End If
                             DrRpt("BMrpType") = CType(GetRptChild.Items(k).FindControl("hidAMrpType"), HtmlInputHidden).Value
-                            acalCopy = CType(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value, Double)
+                            acalCopy = Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
 
                             If acalCopy = 0 Then
                                 acalCopy = 1
@@ -648,12 +647,12 @@ Partial Class NS_IssuetoPatientDup
                             If Scheme = "" Then
                                 Scheme = "N"
                             End If
-                            bcalcvat = CType(IIf(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value)), Double)
+                            bcalcvat = CType(If(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value)), Double)
                             If (bcalcvat = 0) Then
                                 bcalcvat = 1
                             End If
 
-                            bpackvat = CType(IIf(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value)), Double)
+                            bpackvat = CType(If(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value)), Double)
                             If (bpackvat = 0) Then
                                 bpackvat = 1
                             End If

@@ -361,12 +361,12 @@ Partial Class NS_IssuetoPatientDup
                 End If
                 ' A zero or empty strip or pack count becomes 1, so the divisions below never
                 ' divide by zero.
-                strip = IIf(dr2("ITN_STRIP").ToString() = "", 0, Convert.ToDouble(dr2("ITN_STRIP")))
+                strip = If(dr2("ITN_STRIP").ToString() = "", 0, Convert.ToDouble(dr2("ITN_STRIP")))
                 If (strip = 0) Then
                     strip = 1
                 End If
 
-                pack = IIf(dr2("ITN_PACK").ToString() = "", 0, Convert.ToDouble(dr2("ITN_PACK")))
+                pack = If(dr2("ITN_PACK").ToString() = "", 0, Convert.ToDouble(dr2("ITN_PACK")))
                 If (pack = 0) Then
                     pack = 1
                 End If
@@ -374,6 +374,7 @@ Partial Class NS_IssuetoPatientDup
 
                 ' The loose-unit price is computed only when a break quantity exists. A break
                 ' quantity of 0 is treated as 1.
+                grsales = 0
                 If Not (IsDBNull(dr2("PBN_ITN_BREAKQTY"))) Then
 
 

@@ -81,7 +81,7 @@ Partial Public Class NS_IssuetoPatientDup
             Dim actTax As String = ""
             Dim rowNum As DataRow
             Dim drBatch As DataRow
-            If (MedCode <> "" And qty <> "" Or loose <> "") Then
+            If (MedCode <> "" And (qty <> "" Or loose <> "")) Then
 
                 If Request("EntryFrom") = "CA" Then
                     hidSalesCess.Value = objIppt.GetCessAmount(Session("CAPHOuCode").ToString())
@@ -432,7 +432,7 @@ Partial Public Class NS_IssuetoPatientDup
                             CessAmount = (combineQtyLoose * CesspercentVal) / 100
                         End If
                     Else
-                        totalPurchasevalueExcludingTax = looseAmount + Orgmrp
+                        totalPurchasevalueExcludingTax = combineQtyLoose
                         taxAmount = ((totalPurchasevalueExcludingTax * taxValPercent) / 100)
                         If taxAmount > 0 Then
                             CessAmount = (totalPurchasevalueExcludingTax * CesspercentVal) / 100

@@ -103,7 +103,7 @@ Partial Class NS_IssuetoPatientDup
 
                 If gstExist = "Y" Then
                     Gstamt = Math.Truncate(GstAmt * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                    If GstAmt * (10 ^ decimalCount) Mod 2 <> 0 Then Gstamt += 1 / (10 ^ decimalCount)
+                    If Math.Round(GstAmt * (10 ^ decimalCount)) Mod 2 <> 0 Then Gstamt += 1 / (10 ^ decimalCount)
                 Else
                     Gstamt = Math.Round(Gstamt, decimalCount)
                 End If
@@ -111,7 +111,7 @@ Partial Class NS_IssuetoPatientDup
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
                     PatientPayTax = CDbl(PatientPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value)
                     PatientPayTax = Math.Truncate(PatientPayTax * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                    If PatientPayTax * (10 ^ decimalCount) Mod 2 <> 0 Then PatientPayTax += 1 / (10 ^ decimalCount)
+                    If Math.Round(PatientPayTax * (10 ^ decimalCount)) Mod 2 <> 0 Then PatientPayTax += 1 / (10 ^ decimalCount)
                     CustPayTax = CDbl(CustPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value)
                     Cesscess = Cesscess + CDbl(CType(RptOth.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value)
                     CessCredit = CessCredit + CDbl(CType(RptOth.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value)

@@ -36,6 +36,8 @@ Public Class EarlierIssueTests
         Choose("PARA500", "7")
         Add()
         Save()
+        ' From the main menu, with no patient looked up, the outlet's issues are listed.
+        Page.Open("/NS/IssuetoPatients.aspx?MenuFrom=MM")
         Page.Click("BtnView")
         ClickIssue("imgDelete", "IP1001")
         Assert.Equal("R", Page.Value("hidRemovedMode"))

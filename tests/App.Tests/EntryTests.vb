@@ -11,8 +11,8 @@ Public Class EntryTests
         Assert.Equal("PARA500", form(row & "hidMedCode"))
         Assert.Equal("7", form(row & "hdnQty"))
         Assert.Equal(14D, CDec(Page.Value("txtgrosssales")))
-        Assert.Equal(2D, CDec(Page.Value("txtsalestax")))
-        Assert.Equal(16D, CDec(Page.Value("txtfinalamt")))
+        Assert.Equal(0.7D, CDec(Page.Value("txtsalestax")))
+        Assert.Equal(14.7D, CDec(Page.Value("txtfinalamt")))
         Assert.Equal("", form(Page.Footer() & "hidMedCode"))
     End Sub
 
@@ -41,14 +41,20 @@ Public Class EntryTests
     <Fact>
     Public Sub AnEditedMedicineReplacesItsRow()
         Choose("AMOX250", "2")
+        Dim cess As String = Page.Fields().First(Function(f) f.Key.StartsWith("RptBatchDet$") AndAlso f.Key.EndsWith("$txtCessAmount")).Value
+        Add()
+        Choose("VITC", "4")
         Add()
         Page.Click(Rows()(0) & "imgEdit")
         Assert.Equal("E", Page.Value("hdnMode"))
         Assert.Equal("2", Page.Value(Page.Footer().Replace("$", "_") & "TxtQty"))
+        Assert.Equal(CDec(cess), CDec(Page.Fields().First(Function(f) f.Key.StartsWith("RptBatchDet$") AndAlso f.Key.EndsWith("$txtCessAmount")).Value))
         Choose("AMOX250", "3")
         Add()
-        Dim row As String = Assert.Single(Rows())
+        Dim row As String = Rows().First(Function(r) Page.Fields()(r & "hidMedCode") = "AMOX250")
+        Assert.Equal(2, Rows().Count)
         Assert.Equal("3", Page.Fields()(row & "hdnQty"))
+        Assert.Equal(12D, CDec(Page.Fields()(row & "hidMedTax")))
     End Sub
 
     <Fact>

@@ -9,9 +9,10 @@ Public Class SaveTests
     <Fact>
     Public Sub ASavedIssueIsStoredTakesTheStockAndShowsTheNextNumber()
         Choose("PARA500", "7")
-        Add()
-        Save()
+        Add(discount:=2)
+        Save(New Dictionary(Of String, String) From {{"txtDisAuthority", "Medical Superintendent"}, {"hidDisAuth", "DA1"}})
         Assert.Contains("ShowError('Info','Data saved successfully. ')", Page.Scripts())
+        Assert.Equal("14.00 2.00 12.00", Value("SELECT bmn_gramt || ' ' || bmn_disamt || ' ' || bmn_netamt FROM issue_master WHERE bm_no = 'IP1001'"))
         Assert.Equal("0/4", Stock("P-SOON"))
         Assert.Equal("18/0", Stock("P-LATE"))
         Assert.Equal("IP1002", Page.Text("Div_Issue_Number"))
@@ -61,7 +62,7 @@ Public Class SaveTests
         Choose("PARA500", "7")
         Add(discount:=2)
         Save(New Dictionary(Of String, String) From {{"txtDisAuthority", "Medical Superintendent"}, {"hidDisAuth", "DA1"}})
-        Assert.Contains("ShowError('Info','Nothing to save. ')", Page.Scripts())
+        Assert.Contains("ShowError('Info','Given discount is not within the limit, Maximum Discount Limit is:1')", Page.Scripts())
         Assert.Equal(3L, Value("SELECT COUNT(*) FROM issue_master"))
     End Sub
 
@@ -86,6 +87,21 @@ Public Class SaveTests
         Assert.Equal(sgst - CDec(row(4)), CDec(row(5)))
         Assert.Equal(Math.Round(cgst * 20 / 100, 2), CDec(row(6)))
         Assert.Equal(cgst - CDec(row(6)), CDec(row(7)))
+    End Sub
+
+    <Fact>
+    Public Sub AnEvenTaxStaysEvenAndAnItemWithoutItsGstSplitIsSaved()
+        Value("UPDATE item SET itn_cgstper = NULL, itn_sgstper = NULL WHERE it_code = 'PARA500'")
+        Choose("VITC", "11")
+        Add()
+        Assert.Equal(1.1D, CDec(Page.Value("txtsalestax")))
+        Choose("PARA500", "7")
+        Add()
+        Save()
+        Assert.Contains("ShowError('Info','Data saved successfully. ')", Page.Scripts())
+        Dim issued As String = "FROM issue_detail d JOIN issue_master m USING (req_no) WHERE m.bm_no = 'IP1001' AND d.it_code = "
+        Assert.Equal(1.1D, CDec(Value("SELECT bmn_saletax " & issued & "'VITC'")))
+        Assert.Equal(0D, CDec(Value("SELECT SUM(bmc_cgst) " & issued & "'PARA500'")))
     End Sub
 
 End Class
