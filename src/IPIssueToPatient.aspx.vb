@@ -276,8 +276,8 @@ Partial Class NS_IssuetoPatientDup
                                 End If
 
                                 If hidMhcGst.Value = "Y" Then
-                                    mTax = Truncate(mTax * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                                    If Math.Round(mTax * (10 ^ decimalCount)) Mod 2 <> 0 Then
+                                    mTax = Truncate(CDec(mTax) * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
+                                    If CDec(mTax) * CDec(10 ^ decimalCount) Mod 2 <> 0 Then
                                         mTax = mTax + (1 / (10 ^ decimalCount))
                                     End If
                                     bl.BMN_SALETAX = CDec(mTax)

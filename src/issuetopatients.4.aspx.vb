@@ -102,16 +102,16 @@ Partial Class NS_IssuetoPatientDup
                 Next
 
                 If gstExist = "Y" Then
-                    Gstamt = Math.Truncate(GstAmt * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                    If Math.Round(GstAmt * (10 ^ decimalCount)) Mod 2 <> 0 Then Gstamt += 1 / (10 ^ decimalCount)
+                    Gstamt = Math.Truncate(GstAmt * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
+                    If GstAmt * CDec(10 ^ decimalCount) Mod 2 <> 0 Then Gstamt += 1 / (10 ^ decimalCount)
                 Else
                     Gstamt = Math.Round(Gstamt, decimalCount)
                 End If
 
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
                     PatientPayTax = CDbl(PatientPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value)
-                    PatientPayTax = Math.Truncate(PatientPayTax * (10 ^ decimalCount)) / (10 ^ decimalCount)
-                    If Math.Round(PatientPayTax * (10 ^ decimalCount)) Mod 2 <> 0 Then PatientPayTax += 1 / (10 ^ decimalCount)
+                    PatientPayTax = Math.Truncate(PatientPayTax * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
+                    If PatientPayTax * CDec(10 ^ decimalCount) Mod 2 <> 0 Then PatientPayTax += 1 / (10 ^ decimalCount)
                     CustPayTax = CDbl(CustPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value)
                     Cesscess = Cesscess + CDbl(CType(RptOth.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value)
                     CessCredit = CessCredit + CDbl(CType(RptOth.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value)

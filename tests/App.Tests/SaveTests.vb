@@ -97,6 +97,9 @@ Public Class SaveTests
         Assert.Equal(1.1D, CDec(Page.Value("txtsalestax")))
         Choose("PARA500", "7")
         Add()
+        Choose("AMOX250", "2")
+        Add()
+        Assert.Equal(3.12D, CDec(Page.Value("txtsalestax")))
         Save()
         Assert.Contains("ShowError('Info','Data saved successfully. ')", Page.Scripts())
         Dim issued As String = "FROM issue_detail d JOIN issue_master m USING (req_no) WHERE m.bm_no = 'IP1001' AND d.it_code = "
