@@ -391,7 +391,6 @@ Partial Class NS_IssuetoPatientDup
 
                     Dim dblNETAmount As Double = CDbl(masRows.Sum(Function(p) p.BDN_AMOUNT))
                     Dim dblTaxAmount As Double = CDbl(masRows.Sum(Function(p) p.BMN_DISAMT))
-                    Dim dblTotalAmount As Double = dblNETAmount - dblTaxAmount
                     Dim mGross As Double = CDbl(masRows.Where(Function(p) p.BDC_CANCEL = "N").Sum(Function(p) p.BDN_TOTAMOUNT))
 
                     blMaster.BMN_GRAMT = Math.Round(mGross, Convert.ToInt32(decimalCount))
