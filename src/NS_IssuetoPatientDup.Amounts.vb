@@ -36,7 +36,7 @@ Partial Class NS_IssuetoPatientDup
     End Sub
     Private Sub GetAmount()
         Dim TotalAmount As Double
-        Dim hidDisc As Decimal
+        Dim discount As Decimal
         Dim copayment As Decimal
         Dim copaypercent As Decimal
         Dim SchrateTax As Decimal
@@ -49,15 +49,13 @@ Partial Class NS_IssuetoPatientDup
         Dim CessCredit As Decimal
         Dim NetGross As Decimal
         Dim TotGross As Decimal
-        Dim cusRepCount As Decimal
-        Dim RptOth As Repeater = RptMedicine
-        Dim fndRepOth As Repeater
+        Dim cusPayable As Decimal
+        Dim AllDataRpt As Repeater
         Dim Noninsure As Decimal
         Dim Slabgst1 As Decimal
         Dim SlabgstCess1 As Decimal
-        Dim Schemeval As String
-        Gstamt = 0
-        GstCessamt = 0
+        gstamt = 0
+        gstCessamt = 0
         PatientPayTax = 0
         CustPayTax = 0
         Cesscess = 0
@@ -67,73 +65,69 @@ Partial Class NS_IssuetoPatientDup
         Noninsure = 0
         Slabgst1 = 0
         SlabgstCess1 = 0
-        Schemeval = ""
         copaypercent = 0
         Try
             For i = 0 To RptMedicine.Items.Count - 1
-                If CDbl(DirectCast(RptOth.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value) = 1 Then Continue For
-                If CType(RptOth.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value = "" Then
-                    CType(RptOth.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
+                If CDbl(DirectCast(RptMedicine.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value) = 1 Then Continue For
+                If CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value = "" Then
+                    CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
                 End If
-                If String.IsNullOrEmpty(CType(RptOth.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value) = True Then
-                    CType(RptOth.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
+                If String.IsNullOrEmpty(CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value) = True Then
+                    CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
                 End If
-                If String.IsNullOrEmpty(CType(RptOth.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value) = True Then
-                    CType(RptOth.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
+                If String.IsNullOrEmpty(CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value) = True Then
+                    CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value = FormatNumber(0, decimalCount)
                 End If
 
-                fndRepOth = CType(RptOth.Items(i).FindControl("RptAllData"), Repeater)
-                For cf = 0 To fndRepOth.Items.Count - 1
-                    If Not String.IsNullOrEmpty(CType(fndRepOth.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) AndAlso Convert.ToDouble(CType(fndRepOth.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) <> 0 Then
-                        Dim hidAmount As String = CType(fndRepOth.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value
-                        Dim hidGstper As String = CType(fndRepOth.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value
+                AllDataRpt = CType(RptMedicine.Items(i).FindControl("RptAllData"), Repeater)
+                For cf = 0 To AllDataRpt.Items.Count - 1
+                    If Not String.IsNullOrEmpty(CType(AllDataRpt.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) AndAlso Convert.ToDouble(CType(AllDataRpt.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) <> 0 Then
                         If gstNetTax = "Y" Then
-                            Dim amont As Double = CType(fndRepOth.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value
-                            Dim desc As Double = CType(fndRepOth.Items(cf).FindControl("hidADisc"), HtmlInputHidden).Value
-                            Slabgst1 = ((amont - desc) * CDbl(CType(fndRepOth.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value)) / 100
-                            SlabgstCess1 = ((amont - desc) * Val(CType(fndRepOth.Items(cf).FindControl("hidACessper"), HtmlInputHidden).Value)) / 100
+                            Dim amount As Double = CType(AllDataRpt.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value
+                            Dim disc As Double = CType(AllDataRpt.Items(cf).FindControl("hidADisc"), HtmlInputHidden).Value
+                            Slabgst1 = ((amount - disc) * CDbl(CType(AllDataRpt.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value)) / 100
+                            SlabgstCess1 = ((amount - disc) * Val(CType(AllDataRpt.Items(cf).FindControl("hidACessper"), HtmlInputHidden).Value)) / 100
                         Else
-                            Slabgst1 = (CDbl(CType(fndRepOth.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value) * (CDbl(CType(fndRepOth.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) / 100))
-                            SlabgstCess1 = ((CDbl(CType(fndRepOth.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value) * Val(CType(fndRepOth.Items(cf).FindControl("hidACessper"), HtmlInputHidden).Value) / 100))
+                            Slabgst1 = (CDbl(CType(AllDataRpt.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value) * (CDbl(CType(AllDataRpt.Items(cf).FindControl("hidATxSlaper"), HtmlInputHidden).Value) / 100))
+                            SlabgstCess1 = ((CDbl(CType(AllDataRpt.Items(cf).FindControl("hidAAmount"), HtmlInputHidden).Value) * Val(CType(AllDataRpt.Items(cf).FindControl("hidACessper"), HtmlInputHidden).Value) / 100))
                         End If
-                        GstAmt += Math.Round(Slabgst1, decimalCount)
-                        GstCessAmt += Math.Round(SlabgstCess1, decimalCount)
+                        gstamt += Math.Round(Slabgst1, decimalCount)
+                        gstCessamt += Math.Round(SlabgstCess1, decimalCount)
                     End If
                 Next
 
                 If gstExist = "Y" Then
-                    Gstamt = Math.Truncate(GstAmt * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
-                    If GstAmt * CDec(10 ^ decimalCount) Mod 2 <> 0 Then Gstamt += 1 / (10 ^ decimalCount)
+                    gstamt = Math.Truncate(gstamt * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
+                    If gstamt * CDec(10 ^ decimalCount) Mod 2 <> 0 Then gstamt += 1 / (10 ^ decimalCount)
                 Else
-                    Gstamt = Math.Round(Gstamt, decimalCount)
+                    gstamt = Math.Round(gstamt, decimalCount)
                 End If
 
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
-                    PatientPayTax = CDbl(PatientPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value)
+                    PatientPayTax = CDbl(PatientPayTax) + CDbl(CType(RptMedicine.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value)
                     PatientPayTax = Math.Truncate(PatientPayTax * CDec(10 ^ decimalCount)) / (10 ^ decimalCount)
                     If PatientPayTax * CDec(10 ^ decimalCount) Mod 2 <> 0 Then PatientPayTax += 1 / (10 ^ decimalCount)
-                    CustPayTax = CDbl(CustPayTax) + CDbl(CType(RptOth.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value)
-                    Cesscess = Cesscess + CDbl(CType(RptOth.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value)
-                    CessCredit = CessCredit + CDbl(CType(RptOth.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value)
-                    Taxamt = custPayTax + PatientPayTax
+                    CustPayTax = CDbl(CustPayTax) + CDbl(CType(RptMedicine.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value)
+                    Cesscess = Cesscess + CDbl(CType(RptMedicine.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value)
+                    CessCredit = CessCredit + CDbl(CType(RptMedicine.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value)
+                    Taxamt = CustPayTax + PatientPayTax
                     gstCessamt = Cesscess + CessCredit
                 End If
-                TotalAmount += CType(RptOth.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value
-                hidDisc += CType(RptOth.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
-                NetGross += CDbl(CType(RptOth.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value) - CDbl(CType(RptOth.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value)
-                copayment += CDbl(CType(RptOth.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value)
-                copaypercent += CDbl(CType(RptOth.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value)
+                TotalAmount += CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value
+                discount += CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
+                NetGross += CDbl(CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value) - CDbl(CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value)
+                copayment += CDbl(CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value)
+                copaypercent += CDbl(CType(RptMedicine.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value)
                 If Me.hidRemovedMode.Value = "E" Then
-                    gstamt = gstamt + CDbl(CType(RptOth.Items(i).FindControl("hidMedTax"), HtmlInputHidden).Value)
-                    GstCessamt = GstCessamt + CDbl(CType(RptOth.Items(i).FindControl("hidMedCess"), HtmlInputHidden).Value)
+                    gstamt = gstamt + CDbl(CType(RptMedicine.Items(i).FindControl("hidMedTax"), HtmlInputHidden).Value)
+                    gstCessamt = gstCessamt + CDbl(CType(RptMedicine.Items(i).FindControl("hidMedCess"), HtmlInputHidden).Value)
                 End If
-                Schemeval = CType(RptOth.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
-                If CType(RptOth.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N" Then
-                    Noninsure = Noninsure + CDbl(CType(RptOth.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value) + (CDbl(CType(RptOth.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value) - CDbl(CType(RptOth.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value))
+                If CType(RptMedicine.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value = "N" Then
+                    Noninsure = Noninsure + CDbl(CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value) + (CDbl(CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value) - CDbl(CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value))
                 End If
             Next
             txtgrosssales.Value = TotalAmount
-            txtdiscount.Value = hidDisc
+            txtdiscount.Value = discount
             txtnetsales.Value = NetGross
             txtcopayment.Value = copayment
             If hidMhcGst.Value = "Y" Then
@@ -141,10 +135,10 @@ Partial Class NS_IssuetoPatientDup
             ElseIf hidMhcGst.Value = "V" Then
                 txtsalestax.Value = Math.Round(Taxamt, decimalCount)
             Else
-                txtsalestax.Value = Math.Round(Gstamt, decimalCount)
+                txtsalestax.Value = Math.Round(gstamt, decimalCount)
             End If
-            txtcess.Value = Math.Round(GstCessamt, decimalCount)
-            TotGross = NetGross + Math.Round(Gstamt, decimalCount) + Math.Round(GstCessamt, decimalCount)
+            txtcess.Value = Math.Round(gstCessamt, decimalCount)
+            TotGross = NetGross + Math.Round(gstamt, decimalCount) + Math.Round(gstCessamt, decimalCount)
             txtfinalamt.Value = Math.Round(NetGross + txtsalestax.Value + txtcess.Value, decimalCount)
             If ChkInsurance.Checked = True Or hidScCode.Value <> "" Then
                 txtnoninsured.Value = Noninsure
@@ -154,13 +148,13 @@ Partial Class NS_IssuetoPatientDup
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
                     txtsalestax.Value = Math.Round(Taxamt, decimalCount)
                 Else
-                    txtsalestax.Value = Math.Round(Gstamt, decimalCount)
+                    txtsalestax.Value = Math.Round(gstamt, decimalCount)
                 End If
-                txtcess.Value = Math.Round(GstCessamt, decimalCount)
+                txtcess.Value = Math.Round(gstCessamt, decimalCount)
                 txtfinalamt.Value = CDbl(NetGross) + CDbl(txtsalestax.Value) + CDbl(txtcess.Value)
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
-                    CusRepCount = Math.Round(TotGross - CDbl(txtcopayment.Value) - CDbl(Noninsure) - CDbl(SchrateTax), decimalCount)
-                    txtcredit.Value = CusRepCount - (gstamt + GstCessamt)
+                    cusPayable = Math.Round(TotGross - CDbl(txtcopayment.Value) - CDbl(Noninsure) - CDbl(SchrateTax), decimalCount)
+                    txtcredit.Value = cusPayable - (gstamt + gstCessamt)
                 Else
                     txtcredit.Value = Math.Round(TotGross - CDbl(txtcopayment.Value) - CDbl(Noninsure) - CDbl(SchrateTax), decimalCount)
                 End If
@@ -169,7 +163,7 @@ Partial Class NS_IssuetoPatientDup
                     PatPayTax.Value = PatientPayTax
                     txtCessCh.Value = Cesscess
                     txtCessCr.Value = CessCredit
-                    totCusPayAmount.Value = (CusRepCount + custPayTax) - gstamt
+                    totCusPayAmount.Value = (cusPayable + CustPayTax) - gstamt
                     totPatPayAmount.Value = Math.Round(copayment + Noninsure + PatientPayTax + Cesscess, decimalCount)
                 End If
             Else
@@ -208,7 +202,7 @@ Partial Class NS_IssuetoPatientDup
     Protected Sub btDeleteBillDetl_ServerClick(sender As Object, e As EventArgs) Handles btDeleteBillDetl.ServerClick
 
 
-        Dim ObjIpDis As New Cylaza.Mediware.CAS.Domain.IPDischargeBLL
+        Dim ObjIpDis As New IPDischargeBLL
         Dim DisStatus As String = ObjIpDis.CheckDischarge(hidIpNo.Value)
 
 

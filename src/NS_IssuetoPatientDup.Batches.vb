@@ -12,18 +12,15 @@ Partial Public Class NS_IssuetoPatientDup
         Dim objIppt As IPIssuetoPatientsBLL
         Dim objDeptissue As New DepartmentIssueBLL
         objIppt = New IPIssuetoPatientsBLL
-        Dim IType As New System.Data.DataTable
+        Dim dtBatches As New System.Data.DataTable
         Dim strBatchRequired As String
         Dim strStockable As String
         Dim QoH, qty, loose, MedCode, Breakable, Amount As String
-        Dim currentInvDoc As String
-        Dim hsnPerunitBreaking As Decimal
+        Dim breakableQty As Decimal
 
         Dim TQty As Double = 0
         Dim TLoose As Double = 0
-        Dim TaxAmt As Double
 
-        TaxAmt = 0
         Dim dt As New DataTable()
 
         dt.Columns.Add("MedCode")
@@ -60,8 +57,7 @@ Partial Public Class NS_IssuetoPatientDup
         dt.Columns.Add("TaxAmountVal")
         dt.Columns.Add("CessAmountVal")
 
-        Dim BathTable_new = New DataTable()
-        BathTable_new = dt.Clone()
+        Dim emptyBatchTable As DataTable = dt.Clone()
 
         MedCode = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidMedCode"), HtmlInputHidden).Value
         qty = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("TxtQty"), HtmlInputText).Value
@@ -72,9 +68,7 @@ Partial Public Class NS_IssuetoPatientDup
         strBatchRequired = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidBatchRqd"), HtmlInputHidden).Value
         Dim Discount As String = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("TxtDiscount"), HtmlInputText).Value
         Breakable = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidbreakableQty"), HtmlInputHidden).Value
-        Dim hsnPerunit As String = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtTaxPer"), HtmlInputText).Value.Trim()
-        currentInvDoc = CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtCessPer"), HtmlInputText).Value.Trim()
-        hsnPerunitBreaking = Convert.ToDecimal(IIf(Breakable = "" Or Breakable = "0", 1, Breakable))
+        breakableQty = Convert.ToDecimal(IIf(Breakable = "" Or Breakable = "0", 1, Breakable))
         Try
             Dim salesTaxpercent As Decimal = 0
             Dim salesCessper As Decimal = 0
@@ -85,14 +79,14 @@ Partial Public Class NS_IssuetoPatientDup
 
                 If Request("EntryFrom") = "CA" Then
                     hidSalesCess.Value = objIppt.GetCessAmount(Session("CAPHOuCode").ToString())
-                    IType = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("CAPHOuCode").ToString())
+                    dtBatches = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("CAPHOuCode").ToString())
                 Else
                     hidSalesCess.Value = objIppt.GetCessAmount(Session("OutletCode").ToString())
-                    IType = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("OutletCode").ToString())
+                    dtBatches = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("OutletCode").ToString())
                 End If
 
-                If IType.Rows.Count > 0 Then
-                    For Each rowNum In IType.Rows
+                If dtBatches.Rows.Count > 0 Then
+                    For Each rowNum In dtBatches.Rows
                         drBatch = dt.NewRow
 
                         drBatch.Item("MedCode") = MedCode.ToString()
@@ -260,39 +254,38 @@ Partial Public Class NS_IssuetoPatientDup
             RptBatchDet.DataSource = dt
             RptBatchDet.DataBind()
 
-            If IType.Rows.Count > 0 Then
-                TQty = IType.Compute("SUM(ITN_QTY)", "")
-                TLoose = IType.Compute("SUM(ITN_LOOSE)", "")
+            If dtBatches.Rows.Count > 0 Then
+                TQty = dtBatches.Compute("SUM(ITN_QTY)", "")
+                TLoose = dtBatches.Compute("SUM(ITN_LOOSE)", "")
             End If
             Me.ViewState("BatchTable") = dt
-            Dim RemQty As Double = 0
             Dim TotTaxAmt As Double = 0
             Dim decTotamt As Double = 0
             If Val(qty) > TQty Then
                 _genFun.RunScript(Me, "ShowError('Warning','Stock Not Available')", False)
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("TxtQty"), HtmlInputText).Value = ""
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("TxtQty"), HtmlInputText).Focus()
-                RptBatchDet.DataSource = BathTable_new
+                RptBatchDet.DataSource = emptyBatchTable
                 RptBatchDet.DataBind()
 
                 Return
-            ElseIf Val(loose) > Convert.ToDecimal(hsnPerunitBreaking) Then
+            ElseIf Val(loose) > breakableQty Then
                 _genFun.RunScript(Me, "ShowError('Warning','Qty is greater than breakable qty')", False)
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtLoose"), HtmlInputText).Value = ""
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtLoose"), HtmlInputText).Focus()
                 loose = ""
                 If Val(qty) <= 0 Then
-                    RptBatchDet.DataSource = BathTable_new
+                    RptBatchDet.DataSource = emptyBatchTable
                     RptBatchDet.DataBind()
                     Return
                 End If
-            ElseIf Val(loose) > (Convert.ToDecimal(TLoose) + (Convert.ToDecimal(TQty) * hsnPerunitBreaking) - Val(IIf(qty = "", 0, qty) * hsnPerunitBreaking)) Then
+            ElseIf Val(loose) > (Convert.ToDecimal(TLoose) + (Convert.ToDecimal(TQty) * breakableQty) - Val(IIf(qty = "", 0, qty) * breakableQty)) Then
                 _genFun.RunScript(Me, "ShowError('Warning','Stock Not Available')", False)
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtLoose"), HtmlInputText).Value = ""
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtLoose"), HtmlInputText).Focus()
                 loose = ""
                 If Val(qty) <= 0 Then
-                    RptBatchDet.DataSource = BathTable_new
+                    RptBatchDet.DataSource = emptyBatchTable
                     RptBatchDet.DataBind()
                     Return
                 End If
@@ -313,15 +306,15 @@ Partial Public Class NS_IssuetoPatientDup
                     MrpTyp = "N"
                 End If
 
-                Dim intStripQty As Decimal = If(CType(RptBatchDet.Items(index).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0D, Convert.ToDecimal(CType(RptBatchDet.Items(index).FindControl("hidStrip"), HtmlInputHidden).Value))
-                If intStripQty = 0 Then intStripQty = 1
-                Dim intPack As Decimal = If(CType(RptBatchDet.Items(index).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0D, Convert.ToDecimal(CType(RptBatchDet.Items(index).FindControl("hidItnPack"), HtmlInputHidden).Value))
-                If intPack = 0 Then intPack = 1
+                Dim stripQty As Decimal = If(CType(RptBatchDet.Items(index).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0D, Convert.ToDecimal(CType(RptBatchDet.Items(index).FindControl("hidStrip"), HtmlInputHidden).Value))
+                If stripQty = 0 Then stripQty = 1
+                Dim pack As Decimal = If(CType(RptBatchDet.Items(index).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0D, Convert.ToDecimal(CType(RptBatchDet.Items(index).FindControl("hidItnPack"), HtmlInputHidden).Value))
+                If pack = 0 Then pack = 1
 
                 If FQty > 0 Then
-                    FLoose = FLoose + FQty * Convert.ToDecimal(hsnPerunitBreaking) - Val(IIf(qty = "", 0, qty) * hsnPerunitBreaking)
+                    FLoose = FLoose + FQty * breakableQty - Val(IIf(qty = "", 0, qty) * breakableQty)
                 Else
-                    FLoose = FLoose + FQty * Convert.ToDecimal(hsnPerunitBreaking)
+                    FLoose = FLoose + FQty * breakableQty
                 End If
                 If FLoose <= 0 Then
                     FLoose = 0
@@ -374,11 +367,11 @@ Partial Public Class NS_IssuetoPatientDup
                 Dim Orgmrp As Decimal = Convert.ToDecimal(CType(RptBatchDet.Items(index).FindControl("LblBMrp"), Label).Text)
                 If RemLooseVal > 0 Then
                     If MrpTyp = "N" Then
-                        OrgmrpSUnit = Orgmrp / hsnPerunitBreaking
+                        OrgmrpSUnit = Orgmrp / breakableQty
                     ElseIf MrpTyp = "B" Then
-                        OrgmrpSUnit = ((Orgmrp / intPack) / intStripQty) / hsnPerunitBreaking
+                        OrgmrpSUnit = ((Orgmrp / pack) / stripQty) / breakableQty
                     Else
-                        OrgmrpSUnit = (Orgmrp / intStripQty) / hsnPerunitBreaking
+                        OrgmrpSUnit = (Orgmrp / stripQty) / breakableQty
                     End If
 
                 End If
@@ -405,9 +398,9 @@ Partial Public Class NS_IssuetoPatientDup
                         Case "N"
                             combineAmountBeforeTax = Orgmrp * Remqtyval
                         Case "B"
-                            combineAmountBeforeTax = ((Orgmrp / intPack) / intStripQty) * Remqtyval
+                            combineAmountBeforeTax = ((Orgmrp / pack) / stripQty) * Remqtyval
                         Case Else
-                            combineAmountBeforeTax = (Orgmrp / intStripQty) * Remqtyval
+                            combineAmountBeforeTax = (Orgmrp / stripQty) * Remqtyval
                     End Select
 
                 End If
@@ -422,9 +415,6 @@ Partial Public Class NS_IssuetoPatientDup
                 TotTaxAmt = TotTaxAmt + Convert.ToDouble(taxQtyValue) + Convert.ToDouble(taxLooseValue)
                 combineQtyLoose = combineAmountBeforeTax + looseAmount
 
-                If hsnPerunit = "" Then
-                    hsnPerunit = "0"
-                End If
                 If hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y" Then
                     If gstNetTax = "Y" Then
                         taxAmount = (combineQtyLoose * taxValPercent) / 100

@@ -12,12 +12,10 @@ Partial Public Class NS_IssuetoPatientDup
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 
-#Region "Fill Repeater"
     ''' <summary>
     ''' The hospital decimal setting; Page_Load sets it on every request.
     ''' </summary>
     Dim decimalCount As Integer
-#End Region
 
     Protected WithEvents hidScheme As HtmlInputHidden
     Protected WithEvents hdnActionState As HtmlInputHidden
@@ -35,7 +33,6 @@ Partial Public Class NS_IssuetoPatientDup
         Dim bdate As DateTime
         Dim dt As New DataTable
         Dim IpBLL As New IPConsultBLL
-        Dim _genFun As New GenFunction
         Select Case e.CommandName
             Case "DeleteEntry"
                 ' Acts only when the command argument matches the row's own serial number. Any
@@ -59,8 +56,8 @@ Partial Public Class NS_IssuetoPatientDup
                         dt = IpBLL.Get_IPAdmissDetails(Request("IPNo").ToString())
                     End If
 
-                    Dim NurseStationDto As New NurseStationDto
-                    Dim NurseBLL As New Cylaza.Mediware.CAS.Domain.NurseStationBLL
+                    Dim NurseStationDto As NurseStationDto
+                    Dim NurseBLL As New NurseStationBLL
                     ' Entries from "CA" use the CA outlet code in session and all others use
                     ' OutletCode. Both item-bound handlers apply the same rule, so keep them
                     ' consistent.
@@ -69,15 +66,14 @@ Partial Public Class NS_IssuetoPatientDup
                     Else
                         NurseStationDto = NurseBLL.GetNurseParam(Session("OutletCode").ToString.Trim())
                     End If
-                    If NurseStationDto.BlockBillAfterverify = True Then
+                    If NurseStationDto.BlockBillAfterverify Then
                         If dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)("IPD_VERIFIEDUPTO")) Then
-                            Dim vdate As Date
-                            vdate = dt.Rows(0)("IPD_VERIFIEDUPTO")
+                            Dim vdate As Date = dt.Rows(0)("IPD_VERIFIEDUPTO")
                             ' The comparison is inclusive. If verification ran up to 10/03/2024
                             ' 02:00:00 PM, an entry at exactly 02:00:00 PM is locked and one at
                             ' 02:00:01 PM can be removed.
                             If bdate <= vdate Then
-                                ShowMessage("Cannot delete the entry. Bill verification done upto " & vdate.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture) & "", True)
+                                ShowMessage("Cannot delete the entry. Bill verification done upto " & vdate.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture), True)
                                 Exit Sub
                             End If
                         End If
@@ -100,8 +96,8 @@ Partial Public Class NS_IssuetoPatientDup
                 Dim reqno As String = e.CommandSource.Attributes("data-req").ToString()
                 Dim imno As String = e.CommandSource.Attributes("data-imno").ToString()
 
-                hidprevReqNo.Value = e.CommandSource.Attributes("data-req").ToString()
-                hidPrevBmNo.Value = e.CommandSource.Attributes("data-imno").ToString()
+                hidprevReqNo.Value = reqno
+                hidPrevBmNo.Value = imno
                 Dim items As New Dictionary(Of String, String)
                 items.Add("IssuedPer", CType(e.Item.FindControl("hidissuedPer"), HtmlInputHidden).Value)
                 items.Add("SurType", CType(e.Item.FindControl("hidSurType"), HtmlInputHidden).Value)
@@ -132,10 +128,8 @@ Partial Public Class NS_IssuetoPatientDup
     Protected Sub btnCopayDummy_Click(sender As Object, e As EventArgs) Handles btnCopayDummy.Click
         Try
             If hidScCode.Value <> "" Then
-                Dim dtCopay As New DataTable
-
                 'Source Only Pass the Schemecode for We should know the CoPayment
-                dtCopay = _issuetoPatBll.GetSchemeCopay(HttpContext.Current.Session("HoCode").ToString(), hidScCode.Value, hidITCODE.Value)
+                Dim dtCopay As DataTable = _issuetoPatBll.GetSchemeCopay(HttpContext.Current.Session("HoCode").ToString(), hidScCode.Value, hidITCODE.Value)
                 If dtCopay.Rows.Count > 0 Then
                     ' A co-payment percent already held in hidCoparPer above zero is kept.
                     ' Otherwise the scheme's SMN_IPCOPAYPER is used.
@@ -160,8 +154,6 @@ Partial Public Class NS_IssuetoPatientDup
                         CType(RptMedicine.Controls.Item(RptMedicine.Controls.Count - 1).Controls(0).FindControl("hidFootScheme"), HtmlInputHidden).Value = dtCopay.Rows(0).Item("sc_status").ToString
                     End If
                     'Set the filed setting from Sch MasterTable 
-                    Dim DiscPer As String
-                    DiscPer = FormatNumber(IIf(dtCopay.Rows(0).Item("SMN_IPDISPER").ToString <> "", dtCopay.Rows(0).Item("DISPER").ToString, "0"), decimalCount)
                     CType(RptMedicine.Controls.Item(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtDiscountPer"), HtmlInputText).Value = FormatNumber(IIf(dtCopay.Rows(0).Item("DISPER").ToString <> "", dtCopay.Rows(0).Item("DISPER").ToString, "0"), decimalCount)
 
                 Else
@@ -239,11 +231,9 @@ Partial Public Class NS_IssuetoPatientDup
         End If
         FillRepeater()
         FillBatchRepeater()
-        Dim HospitalSettings As New HospitalSettingsDto
         Dim SettingBll As New SettingsBLL
-
-        HospitalSettings = SettingBll.GetHospitalSettings()
-        decimalCount = Convert.ToDecimal(HospitalSettings.HospitalDecimal)
+        Dim HospitalSettings As HospitalSettingsDto = SettingBll.GetHospitalSettings()
+        decimalCount = HospitalSettings.HospitalDecimal
 
         ' Carries the decimal count to the client.
         hdndecimalcount.Value = decimalCount
@@ -351,7 +341,6 @@ Partial Public Class NS_IssuetoPatientDup
     End Sub
 
     Protected Sub MsgButton_Click(sender As Object, e As EventArgs) Handles MsgButton.Click
-        Dim _genFun As New GenFunction()
         Try
             ' Only the "ContinueSave" state replays the save button click on the client. Any other
             ' state does nothing.
@@ -379,7 +368,6 @@ Partial Public Class NS_IssuetoPatientDup
                 End If
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction()
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
 
         End Try

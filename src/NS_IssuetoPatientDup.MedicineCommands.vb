@@ -27,7 +27,6 @@ Partial Class NS_IssuetoPatientDup
     End Sub
 
     Protected Sub RptMedicine_ItemCommand(ByVal source As System.Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles RptMedicine.ItemCommand
-        Dim _GenFun As New GenFunction
         Dim DtFooterrepeatr As New DataTable
         Dim Dr As DataRow
         DtFooterrepeatr.Columns.Add("Slno")
@@ -68,37 +67,36 @@ Partial Class NS_IssuetoPatientDup
         DtFooterrepeatr.Columns.Add("ou_code")
         Dim Slnoid As Integer = 0
         Dim MedCode As String = ""
-        Dim Disc As String = ""
         Dim DiscPer As String = ""
         Dim Coper As String = ""
         Dim CopayAmt As String = ""
         Dim _Sender As String = e.CommandName
-        Dim BVAT As Double = 0
-        Dim BcalVat As Double
-        Dim acalVat As Double = 0
+        Dim taxAmount As Double = 0
+        Dim pack As Double = 0
+        Dim copayPercent As Double
+        Dim strip As Double = 0
         Dim StrBscheme As String = ""
         Dim _Dr As DataRow
-        Dim acalCopy As Double = 0
-        Dim AdjCopAmt As Double = 0
+        Dim breakableQty As Double = 0
+        Dim cessAmount As Double = 0
         Dim PatPayTax As Double = 0
         Dim CusPayTax As Double = 0
         Dim CusPayCess As Double = 0
         Dim CashPayCess As Double = 0
-        Dim AtotalValue As Double = 0
+        Dim patientTax As Double = 0
         FillChildRepeater()
 
         If (_Sender = "AddRow") Then
             Try
                 Dim BatchCount As Integer = RptBatchDet.Items.Count
-                Dim DtAllData As New DataTable
+                Dim DtAllData As DataTable = _DtChildtab.Clone()
                 Dim _DrAllData As DataRow
-                DtAllData = _DtChildtab.Clone()
                 If BatchCount = 0 Then
                     btndummy_Click(btndummy, New EventArgs)
                 End If
                 Dim GetRptItem As Control = RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0)
                 If CType(GetRptItem.FindControl("hidMedCode"), HtmlInputHidden).Value = "" Then
-                    _GenFun.RunScript(Me, "ShowError('Warning','Enter Valid Medicine Name');", False)
+                    _genFun.RunScript(Me, "ShowError('Warning','Enter Valid Medicine Name');", False)
                     CType(GetRptItem.FindControl("txtMedName"), HtmlInputText).Focus()
                     Exit Sub
                 End If
@@ -106,28 +104,28 @@ Partial Class NS_IssuetoPatientDup
 
                 If CType(GetRptItem.FindControl("TxtQty"), HtmlInputText).Value = "" And Val(CType(GetRptItem.FindControl("txtLoose"), HtmlInputText).Value) = 0 Then
                     If CType(GetRptItem.FindControl("hidbreakable"), HtmlInputHidden).Value = "Y" And (hdnLooseQtyOnly.Value) = "Y" Then
-                        _GenFun.RunScript(Me, "ShowError('Warning','Loose quantity cannot be blank');", False)
+                        _genFun.RunScript(Me, "ShowError('Warning','Loose quantity cannot be blank');", False)
                         CType(GetRptItem.FindControl("txtLoose"), HtmlInputText).Focus()
                         Exit Sub
                     Else
-                        _GenFun.RunScript(Me, "ShowError('Warning','Quantity cannot be blank');", False)
+                        _genFun.RunScript(Me, "ShowError('Warning','Quantity cannot be blank');", False)
                         CType(GetRptItem.FindControl("TxtQty"), HtmlInputText).Focus()
                         Exit Sub
                     End If
                 End If
                 If hidAllowTax.Value = "Y" AndAlso (CType(GetRptItem.FindControl("txtTaxDesc"), HtmlInputText).Value = "" Or CType(GetRptItem.FindControl("hidTaxCode"), HtmlInputHidden).Value = "") Then
-                    _GenFun.RunScript(Me, "ShowError('Warning','Tax cannot be empty');", False)
+                    _genFun.RunScript(Me, "ShowError('Warning','Tax cannot be empty');", False)
                     CType(GetRptItem.FindControl("txtTaxDesc"), HtmlInputText).Focus()
                     Exit Sub
                 End If
 
                 If Val(CType(GetRptItem.FindControl("TxtQty"), HtmlInputText).Value) = 0 And Val(CType(GetRptItem.FindControl("txtLoose"), HtmlInputText).Value) = 0 Then
                     If CType(GetRptItem.FindControl("hidbreakable"), HtmlInputHidden).Value = "Y" And (hdnLooseQtyOnly.Value) = "Y" Then
-                        _GenFun.RunScript(Me, "ShowError('Warning','Loose quantity cannot be zero');", False)
+                        _genFun.RunScript(Me, "ShowError('Warning','Loose quantity cannot be zero');", False)
                         CType(GetRptItem.FindControl("txtLoose"), HtmlInputText).Focus()
                         Exit Sub
                     Else
-                        _GenFun.RunScript(Me, "ShowError('Warning','Quantity cannot be zero');", False)
+                        _genFun.RunScript(Me, "ShowError('Warning','Quantity cannot be zero');", False)
                         CType(GetRptItem.FindControl("TxtQty"), HtmlInputText).Focus()
                         Exit Sub
                     End If
@@ -142,7 +140,7 @@ Partial Class NS_IssuetoPatientDup
                     End If
                 Next
                 If (Qty = 0) Then
-                    _GenFun.RunScript(Me, "ShowError('Warning','Please select a valid batch');", False)
+                    _genFun.RunScript(Me, "ShowError('Warning','Please select a valid batch');", False)
                     Exit Sub
                 End If
                 GetRptItem = Nothing
@@ -157,7 +155,7 @@ Partial Class NS_IssuetoPatientDup
                     Dr("Removed") = CType(RptMedicine.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value
                     Dr("Breakable") = CType(RptMedicine.Items(i).FindControl("hidBreakable"), HtmlInputHidden).Value
                     Dr("BreakableQty") = CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value
-                    acalCopy = Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
+                    breakableQty = Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
                     Dr("Discount") = CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
                     Dr("DiscountPer") = CType(RptMedicine.Items(i).FindControl("hidDiscper"), HtmlInputHidden).Value
                     Dr("Coper") = CType(RptMedicine.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value
@@ -187,8 +185,7 @@ Partial Class NS_IssuetoPatientDup
 
                     If (Dr("Removed") = 1) Then
                     Else
-                        Dim AllDataRpt As New Repeater
-                        AllDataRpt = RptMedicine.Items(i).FindControl("RptAllData")
+                        Dim AllDataRpt As Repeater = RptMedicine.Items(i).FindControl("RptAllData")
                         For j = 0 To AllDataRpt.Items.Count - 1
                             If (CType(AllDataRpt.Items(j).FindControl("hidAMedCode"), HtmlInputHidden).Value <> MedCode) And hdnMode.Value <> "E" Then
                                 _DrAllData = DtAllData.NewRow()
@@ -216,7 +213,6 @@ Partial Class NS_IssuetoPatientDup
                                 _DrAllData("Cessper") = CType(AllDataRpt.Items(j).FindControl("hidACessper"), HtmlInputHidden).Value
                                 _DrAllData("DocDt") = CType(AllDataRpt.Items(j).FindControl("hidADocDt"), HtmlInputHidden).Value
                                 _DrAllData("DocNo") = CType(AllDataRpt.Items(j).FindControl("hidADocNo"), HtmlInputHidden).Value
-                                _DrAllData("DocType") = CType(AllDataRpt.Items(j).FindControl("hidADocType"), HtmlInputHidden).Value
                                 _DrAllData("DocType") = CType(AllDataRpt.Items(j).FindControl("hidADocType"), HtmlInputHidden).Value
                                 _DrAllData("ItcSlno") = CType(AllDataRpt.Items(j).FindControl("hidAItcSlno"), HtmlInputHidden).Value
                                 _DrAllData("ActQty") = CType(AllDataRpt.Items(j).FindControl("hidAActQty"), HtmlInputHidden).Value
@@ -255,7 +251,6 @@ Partial Class NS_IssuetoPatientDup
                                 _DrAllData("DocDt") = CType(AllDataRpt.Items(j).FindControl("hidADocDt"), HtmlInputHidden).Value
                                 _DrAllData("DocNo") = CType(AllDataRpt.Items(j).FindControl("hidADocNo"), HtmlInputHidden).Value
                                 _DrAllData("DocType") = CType(AllDataRpt.Items(j).FindControl("hidADocType"), HtmlInputHidden).Value
-                                _DrAllData("DocType") = CType(AllDataRpt.Items(j).FindControl("hidADocType"), HtmlInputHidden).Value
                                 _DrAllData("ItcSlno") = CType(AllDataRpt.Items(j).FindControl("hidAItcSlno"), HtmlInputHidden).Value
                                 _DrAllData("ActQty") = CType(AllDataRpt.Items(j).FindControl("hidAActQty"), HtmlInputHidden).Value
                                 _DrAllData("ActLoose") = CType(AllDataRpt.Items(j).FindControl("hidAActLoose"), HtmlInputHidden).Value
@@ -274,21 +269,21 @@ Partial Class NS_IssuetoPatientDup
                 Next
                 Dim GetRptItem2 As Control = RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0)
                 If (hdnMode.Value = "E") Then
-                    If DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Slno<>'" + CType(GetRptItem2.FindControl("hidFootSlno"), HtmlInputHidden).Value + "' AND Removed <> " & 1 & "").Count > 0 Then
-                        _GenFun.RunScript(Me, "ShowError('Warning','Medicine Already added');", False)
+                    If DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Slno<>'" + CType(GetRptItem2.FindControl("hidFootSlno"), HtmlInputHidden).Value + "' AND Removed <> 1").Count > 0 Then
+                        _genFun.RunScript(Me, "ShowError('Warning','Medicine Already added');", False)
                         CType(GetRptItem2.FindControl("txtMedName"), HtmlInputText).Focus()
                         Exit Sub
                     End If
                 End If
                 If (DtFooterrepeatr.Select("Slno='" + CType(GetRptItem2.FindControl("hidFootSlno"), HtmlInputHidden).Value + "'").Count <> 0) And (hdnMode.Value = "E") Then
                     Dr = DtFooterrepeatr.Select("Slno='" + CType(GetRptItem2.FindControl("hidFootSlno"), HtmlInputHidden).Value + "'").FirstOrDefault
-                ElseIf DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Removed <> " & 1 & "").Count = 0 Then
+                ElseIf DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Removed <> 1").Count = 0 Then
                     Dr = DtFooterrepeatr.NewRow()
                     Slnoid = Slnoid + 1
                     Dr("Slno") = Slnoid
                     Dr("Removed") = 0
                 Else
-                    _GenFun.RunScript(Me, "ShowError('Warning','Medicine Already added');", False)
+                    _genFun.RunScript(Me, "ShowError('Warning','Medicine Already added');", False)
                     CType(GetRptItem2.FindControl("txtMedName"), HtmlInputText).Focus()
                     Exit Sub
                 End If
@@ -299,9 +294,9 @@ Partial Class NS_IssuetoPatientDup
                 Dr("Loose") = CType(GetRptItem2.FindControl("txtLoose"), HtmlInputText).Value
                 Dr("Breakable") = CType(GetRptItem2.FindControl("hidbreakable"), HtmlInputHidden).Value
                 Dr("BreakableQty") = CType(GetRptItem2.FindControl("hidbreakableQty"), HtmlInputHidden).Value
-                acalCopy = Val(CType(GetRptItem2.FindControl("hidbreakableQty"), HtmlInputHidden).Value)
-                If acalCopy = 0 Then
-                    acalCopy = 1
+                breakableQty = Val(CType(GetRptItem2.FindControl("hidbreakableQty"), HtmlInputHidden).Value)
+                If breakableQty = 0 Then
+                    breakableQty = 1
                 End If
                 Dr("Discount") = CType(GetRptItem2.FindControl("TxtDiscount"), HtmlInputText).Value
                 Dr("DiscountPer") = CType(GetRptItem2.FindControl("txtDiscountPer"), HtmlInputText).Value
@@ -330,46 +325,45 @@ Partial Class NS_IssuetoPatientDup
                     Dr("ou_code") = Session("OutletCode")
                 End If
 
-                BVAT = Val(CType(GetRptItem2.FindControl("hidTaxAmount"), HtmlInputHidden).Value)
-                BcalVat = Val(CType(GetRptItem2.FindControl("txtCoper"), HtmlInputText).Value)
+                taxAmount = Val(CType(GetRptItem2.FindControl("hidTaxAmount"), HtmlInputHidden).Value)
+                copayPercent = Val(CType(GetRptItem2.FindControl("txtCoper"), HtmlInputText).Value)
                 StrBscheme = CType(GetRptItem2.FindControl("hidFootScheme"), HtmlInputHidden).Value
 
-                AdjCopAmt = Val(CType(GetRptItem2.FindControl("hidCessAmount"), HtmlInputHidden).Value)
+                cessAmount = Val(CType(GetRptItem2.FindControl("hidCessAmount"), HtmlInputHidden).Value)
                 If (hidMhcGst.Value = "V" Or hidMhcGst.Value = "Y") And Not (hfGSTTIpPatient.Value = "N") Then
                     If (ChkInsurance.Checked = True Or hidScCode.Value <> "") Then
                         If StrBscheme = "Y" Then
-                            AtotalValue = BVAT * BcalVat / 100
-                            PatPayTax = Convert.ToDouble(Math.Round(Convert.ToDecimal(AtotalValue), Convert.ToInt32(decimalCount)))
-                            CashPayCess = AdjCopAmt * BcalVat / 100
-                            CashPayCess = Convert.ToDouble(Math.Round(Convert.ToDecimal(CashPayCess), Convert.ToInt32(decimalCount)))
+                            patientTax = taxAmount * copayPercent / 100
+                            PatPayTax = Convert.ToDouble(Math.Round(Convert.ToDecimal(patientTax), decimalCount))
+                            CashPayCess = cessAmount * copayPercent / 100
+                            CashPayCess = Convert.ToDouble(Math.Round(Convert.ToDecimal(CashPayCess), decimalCount))
                         Else
-                            PatPayTax = BVAT
-                            CashPayCess = AdjCopAmt
+                            PatPayTax = taxAmount
+                            CashPayCess = cessAmount
                         End If
                     Else
-                        PatPayTax = BVAT
-                        CashPayCess = AdjCopAmt
+                        PatPayTax = taxAmount
+                        CashPayCess = cessAmount
                     End If
 
-                    CusPayTax = BVAT - PatPayTax
-                    CusPayCess = AdjCopAmt - CashPayCess
+                    CusPayTax = taxAmount - PatPayTax
+                    CusPayCess = cessAmount - CashPayCess
                 End If
 
                 Dr("PatPayTax") = PatPayTax
                 Dr("CusPayTax") = CusPayTax
                 Dr("CessCh") = CashPayCess
                 Dr("CessCr") = CusPayCess
-                Disc = Dr("Discount").ToString
                 DiscPer = Dr("DiscountPer").ToString
                 Coper = Dr("Coper").ToString
                 CopayAmt = Dr("CopayAmt").ToString
-                If DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Removed <> " & 1 & "").Count = 0 Then
+                If DtFooterrepeatr.Select("MedCode='" + CType(GetRptItem2.FindControl("hidMedCode"), HtmlInputHidden).Value + "' AND Removed <> 1").Count = 0 Then
                     DtFooterrepeatr.Rows.Add(Dr)
                 End If
                 GetRptItem2 = Nothing
                 DtFooterrepeatr.AcceptChanges()
                 For i = 0 To RptBatchDet.Items.Count - 1
-                    Dim Chk As New HtmlInputCheckBox
+                    Dim Chk As HtmlInputCheckBox
                     Dim Amount As Double = 0
                     Dim aAmount As Double = 0
                     Chk = CType(RptBatchDet.Items(i).FindControl("chksel"), HtmlInputCheckBox)
@@ -379,13 +373,13 @@ Partial Class NS_IssuetoPatientDup
                         If Type = "" Then
                             Type = "N"
                         End If
-                        acalVat = CType(If(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value)), Double)
-                        If (acalVat = 0) Then
-                            acalVat = 1
+                        strip = If(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidStrip"), HtmlInputHidden).Value))
+                        If (strip = 0) Then
+                            strip = 1
                         End If
-                        BVAT = CType(If(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value)), Double)
-                        If (BVAT = 0) Then
-                            BVAT = 1
+                        pack = If(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(RptBatchDet.Items(i).FindControl("hidItnPack"), HtmlInputHidden).Value))
+                        If (pack = 0) Then
+                            pack = 1
                         End If
                         _Dr("MedCode") = MedCode
                         _Dr("Qty") = CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
@@ -397,19 +391,19 @@ Partial Class NS_IssuetoPatientDup
                                 Case "N"
                                     Amount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value * CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
                                 Case "B"
-                                    Amount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / BVAT / acalVat * CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
+                                    Amount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / pack / strip * CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
                                 Case Else
-                                    Amount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / acalVat * CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
+                                    Amount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / strip * CType(RptBatchDet.Items(i).FindControl("TxtBQty"), HtmlInputText).Value
                             End Select
                         End If
                         If Val(CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value) <> 0 Then
                             Select Case Type
                                 Case "N"
-                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / acalCopy * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
+                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / breakableQty * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
                                 Case "B"
-                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / BVAT / acalVat / acalCopy * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
+                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / pack / strip / breakableQty * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
                                 Case Else
-                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / acalVat / acalCopy * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
+                                    aAmount = CType(RptBatchDet.Items(i).FindControl("hidBMRP"), HtmlInputHidden).Value / strip / breakableQty * CType(RptBatchDet.Items(i).FindControl("TxtBLoose"), HtmlInputText).Value
                             End Select
                         End If
                         _Dr("Amount") = Amount + aAmount
@@ -454,11 +448,9 @@ Partial Class NS_IssuetoPatientDup
                 Next
                 ViewState("BatchData") = _DtChildtab
                 Dim DV As New DataView(_DtChildtab)
-                Dim sumQty() As DataRow = DV.ToTable(False, "Qty").Select()
                 Dim sumAmount() As DataRow = DV.ToTable(False, "Amount").Select()
-                Dim GetQty As Double = Convert.ToDouble(sumQty.Sum(Function(x) Val(x("Qty"))))
-                Dim GetAmt As Double = Convert.ToDouble(sumAmount.Sum(Function(x) CDbl(x("Amount"))))
-                Dr("TotalAmount") = Math.Round(GetAmt, Convert.ToInt32(decimalCount))
+                Dim GetAmt As Double = sumAmount.Sum(Function(x) CDbl(x("Amount")))
+                Dr("TotalAmount") = Math.Round(GetAmt, decimalCount)
                 RptMedicine.DataSource = DtFooterrepeatr
                 RptMedicine.DataBind()
                 For Each _DrChild As DataRow In _DtChildtab.Rows
@@ -503,8 +495,7 @@ Partial Class NS_IssuetoPatientDup
 
                 DtAllData.AcceptChanges()
                 For i = 0 To RptMedicine.Items.Count - 1
-                    Dim AllDataRpt As New Repeater
-                    AllDataRpt = RptMedicine.Items(i).FindControl("RptAllData")
+                    Dim AllDataRpt As Repeater = RptMedicine.Items(i).FindControl("RptAllData")
                     Dim MedCod As String = CType(RptMedicine.Items(i).FindControl("hidMedCode"), HtmlInputHidden).Value
                     Dim DrMedCde() As DataRow = DtAllData.Select("MedCode='" + MedCod + "'", "")
                     AllDataRpt.DataSource = DrMedCde
@@ -515,14 +506,13 @@ Partial Class NS_IssuetoPatientDup
                 hidEditTax.Value = ""
                 CType(RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0).FindControl("txtMedName"), HtmlInputText).Focus()
             Catch ex As Exception
-                _GenFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
+                _genFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
             End Try
         ElseIf (_Sender = "EditRow") Then
             Try
                 hdnMode.Value = "E"
                 btSave.Enabled = True
-                Dim DtAllData As New DataTable
-                DtAllData = _DtChildtab.Clone()
+                Dim DtAllData As DataTable = _DtChildtab.Clone()
                 Dim DtBachRpt As New DataTable
                 DtBachRpt.Columns.Add("MedCode")
                 DtBachRpt.Columns.Add("BatchCode")
@@ -556,10 +546,9 @@ Partial Class NS_IssuetoPatientDup
                 DtBachRpt.Columns.Add("BATotalValue")
                 DtBachRpt.Columns.Add("TaxAmountVal")
                 DtBachRpt.Columns.Add("CessAmountVal")
-                Dim GetRptItem As Repeater = RptMedicine
                 DtFooterrepeatr.Clear()
                 For i = 0 To RptMedicine.Items.Count - 1
-                    If e.CommandArgument = CType(GetRptItem.Items(i).FindControl("hidslno"), HtmlInputHidden).Value Then
+                    If e.CommandArgument = CType(RptMedicine.Items(i).FindControl("hidslno"), HtmlInputHidden).Value Then
                         Dim GetUpdateRpt As Control = RptMedicine.Controls(RptMedicine.Controls.Count - 1).Controls(0)
                         CType(GetUpdateRpt.FindControl("txtMedName"), HtmlInputText).Value = CType(RptMedicine.Items(i).FindControl("hidMeddesc"), HtmlInputHidden).Value
                         CType(GetUpdateRpt.FindControl("hidMedCode"), HtmlInputHidden).Value = CType(RptMedicine.Items(i).FindControl("hidMedCode"), HtmlInputHidden).Value
@@ -610,12 +599,10 @@ Partial Class NS_IssuetoPatientDup
                         End If
                         Dim AmountVal As Double
                         Dim aAmountVal As Double
-                        Dim bpackvat As Double
-                        Dim bcalcvat As Double
 
 
                         GetUpdateRpt = Nothing
-                        Dim GetRptChild As Repeater = CType(GetRptItem.Items(i).FindControl("RptAllData"), Repeater)
+                        Dim GetRptChild As Repeater = CType(RptMedicine.Items(i).FindControl("RptAllData"), Repeater)
                         For k = 0 To GetRptChild.Items.Count - 1
                             Dim DrRpt As DataRow
                             DrRpt = DtBachRpt.NewRow()
@@ -638,23 +625,23 @@ Partial Class NS_IssuetoPatientDup
                                 DrRpt("BType") = "Box"
                             End If
                             DrRpt("BMrpType") = CType(GetRptChild.Items(k).FindControl("hidAMrpType"), HtmlInputHidden).Value
-                            acalCopy = Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
+                            breakableQty = Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
 
-                            If acalCopy = 0 Then
-                                acalCopy = 1
+                            If breakableQty = 0 Then
+                                breakableQty = 1
                             End If
                             Dim Scheme As String = CType(GetRptChild.Items(k).FindControl("hidAMrpType"), HtmlInputHidden).Value
                             If Scheme = "" Then
                                 Scheme = "N"
                             End If
-                            bcalcvat = CType(If(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value)), Double)
-                            If (bcalcvat = 0) Then
-                                bcalcvat = 1
+                            strip = If(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value))
+                            If (strip = 0) Then
+                                strip = 1
                             End If
 
-                            bpackvat = CType(If(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value)), Double)
-                            If (bpackvat = 0) Then
-                                bpackvat = 1
+                            pack = If(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value = "", 0, Convert.ToDouble(CType(GetRptChild.Items(k).FindControl("hidAItnPack"), HtmlInputHidden).Value))
+                            If (pack = 0) Then
+                                pack = 1
                             End If
 
                             If Val(CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value) <> 0 Then
@@ -662,23 +649,23 @@ Partial Class NS_IssuetoPatientDup
                                     Case "N"
                                         AmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value * CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
                                     Case "B"
-                                        AmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / bpackvat / bcalcvat * CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
+                                        AmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / pack / strip * CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
                                     Case Else
-                                        AmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / bcalcvat * CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
+                                        AmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / strip * CType(GetRptChild.Items(k).FindControl("hidAQty"), HtmlInputHidden).Value
                                 End Select
                             End If
                             If Val(CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value) <> 0 Then
                                 Select Case Scheme
                                     Case "N"
-                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / acalCopy * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
+                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / breakableQty * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
                                     Case "B"
-                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / bpackvat / bcalcvat / acalCopy * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
+                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / pack / strip / breakableQty * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
                                     Case Else
-                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / bcalcvat / acalCopy * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
+                                        aAmountVal = CType(GetRptChild.Items(k).FindControl("hidAMrp"), HtmlInputHidden).Value / strip / breakableQty * CType(GetRptChild.Items(k).FindControl("hidALoose"), HtmlInputHidden).Value
                                 End Select
                             End If
 
-                            DrRpt("BAmount") = Math.Round(AmountVal + aAmountVal - CType(GetRptChild.Items(k).FindControl("hidADisc"), HtmlInputHidden).Value, Convert.ToInt32(decimalCount))
+                            DrRpt("BAmount") = Math.Round(AmountVal + aAmountVal - CType(GetRptChild.Items(k).FindControl("hidADisc"), HtmlInputHidden).Value, decimalCount)
                             DrRpt("BMrp") = CType(GetRptChild.Items(k).FindControl("hidAActmrp"), HtmlInputHidden).Value
                             DrRpt("BOrgMrp") = CType(GetRptChild.Items(k).FindControl("hidOriginalMrp"), HtmlInputHidden).Value
                             DrRpt("BStrip") = CType(GetRptChild.Items(k).FindControl("hidAStrip"), HtmlInputHidden).Value
@@ -705,7 +692,6 @@ Partial Class NS_IssuetoPatientDup
                         GetRptChild = Nothing
                     End If
                 Next
-                GetRptItem = Nothing
                 RptBatchDet.DataSource = DtBachRpt
                 RptBatchDet.DataBind()
                 For i = 0 To RptBatchDet.Items.Count - 1
@@ -713,12 +699,12 @@ Partial Class NS_IssuetoPatientDup
                     ChkBoxCheck = CType(RptBatchDet.Items(i).FindControl("chksel"), HtmlInputCheckBox)
                     ChkBoxCheck.Checked = True
                 Next
-                _GenFun.RunScript(Me, "$('#RptMedicine_TxtQty').click();", True)
-                _GenFun.RunScript(Me, "ValidateBreakable();", False)
+                _genFun.RunScript(Me, "$('#RptMedicine_TxtQty').click();", True)
+                _genFun.RunScript(Me, "ValidateBreakable();", False)
                 hidEditCess.Value = txtcess.Value
                 hidEditTax.Value = txtsalestax.Value
             Catch ex As Exception
-                _GenFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
+                _genFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
             End Try
         ElseIf (_Sender = "ClearRow") Then
             Try
@@ -750,9 +736,8 @@ Partial Class NS_IssuetoPatientDup
                 CType(GetIniControls.FindControl("hidTaxPer"), HtmlInputHidden).Value = ""
                 CType(GetIniControls.FindControl("hidCessper"), HtmlInputHidden).Value = ""
                 GetIniControls = Nothing
-                Dim fillepmty As DataTable = CType(ViewState("BatchTable"), DataTable)
-                Dim fillempty1 As DataTable = fillepmty.Clone()
-                RptBatchDet.DataSource = fillempty1
+                Dim batchTable As DataTable = CType(ViewState("BatchTable"), DataTable)
+                RptBatchDet.DataSource = batchTable.Clone()
                 RptBatchDet.DataBind()
                 hdnMode.Value = ""
                 txtgrosssales.Value = hidPrevGross.Value
@@ -770,75 +755,70 @@ Partial Class NS_IssuetoPatientDup
                     txtnetsales.Value = Val(txtgrosssales.Value) - Val(txtdiscount.Value)
                     txtfinalamt.Value = Val(txtnetsales.Value) + Val(txtsalestax.Value)
                     Dim Value1 As Double = Val(txtfinalamt.Value - txtcopayment.Value)
-                    txtcredit.Value = Math.Round(Value1, Convert.ToInt32(decimalCount))
+                    txtcredit.Value = Math.Round(Value1, decimalCount)
                 End If
                 hidEditCess.Value = ""
                 hidEditTax.Value = ""
             Catch ex As Exception
-                _GenFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
+                _genFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
             End Try
         ElseIf (_Sender = "DeleteRow") Then
             Try
                 Dim Dr1 As DataRow
                 If CType(RptMedicine.Items(e.CommandArgument - 1).FindControl("hidItemRefund"), HtmlInputHidden).Value = "Y" Then
                     If hidRemovedMode.Value = "E" Then
-                        _GenFun.RunScript(Me, "DisableItems();", False)
+                        _genFun.RunScript(Me, "DisableItems();", False)
                         ShowMessage("Item cannot be deleted ,Its refunded", True)
                     End If
                     Exit Sub
                 End If
                 hdnMode.Value = "D"
-                Dim DtNewTable As DataTable = DtFooterrepeatr.Clone()
                 Dim _DrAllData As DataRow
-                Dim DtAllData As New DataTable
-                DtAllData = _DtChildtab.Clone()
-                Dim GetRptItem As Repeater = RptMedicine
+                Dim DtAllData As DataTable = _DtChildtab.Clone()
                 DtFooterrepeatr.Clear()
                 For i = 0 To RptMedicine.Items.Count - 1
                     Dr1 = DtFooterrepeatr.NewRow()
-                    Dr1("Slno") = CType(GetRptItem.Items(i).FindControl("hidslno"), HtmlInputHidden).Value
-                    Dr1("MedDesc") = CType(GetRptItem.Items(i).FindControl("hidMeddesc"), HtmlInputHidden).Value
-                    Dr1("MedCode") = CType(GetRptItem.Items(i).FindControl("hidMedCode"), HtmlInputHidden).Value
-                    Dr1("Qty") = CType(GetRptItem.Items(i).FindControl("hdnQty"), HtmlInputHidden).Value
-                    Dr1("Loose") = CType(GetRptItem.Items(i).FindControl("hdnLoose"), HtmlInputHidden).Value
-                    Dr1("Breakable") = CType(GetRptItem.Items(i).FindControl("hidBreakable"), HtmlInputHidden).Value
-                    Dr1("BreakableQty") = CType(GetRptItem.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value
-                    Dr1("Discount") = CType(GetRptItem.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
-                    Dr1("DiscountPer") = CType(GetRptItem.Items(i).FindControl("hidDiscper"), HtmlInputHidden).Value
-                    Dr1("Coper") = CType(GetRptItem.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value
-                    Dr1("CopayAmt") = CType(GetRptItem.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value
-                    Dr1("Stockable") = CType(GetRptItem.Items(i).FindControl("hidStockable"), HtmlInputHidden).Value
-                    Dr1("BatchRqd") = CType(GetRptItem.Items(i).FindControl("hidBatchRqd"), HtmlInputHidden).Value
-                    Dr1("TotalAmount") = CType(GetRptItem.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value
-                    Dr1("MedTax") = CType(GetRptItem.Items(i).FindControl("hidMedTax"), HtmlInputHidden).Value
-                    Dr1("MedCess") = CType(GetRptItem.Items(i).FindControl("hidMedCess"), HtmlInputHidden).Value
-                    If e.CommandArgument = CType(GetRptItem.Items(i).FindControl("hidslno"), HtmlInputHidden).Value Then
+                    Dr1("Slno") = CType(RptMedicine.Items(i).FindControl("hidslno"), HtmlInputHidden).Value
+                    Dr1("MedDesc") = CType(RptMedicine.Items(i).FindControl("hidMeddesc"), HtmlInputHidden).Value
+                    Dr1("MedCode") = CType(RptMedicine.Items(i).FindControl("hidMedCode"), HtmlInputHidden).Value
+                    Dr1("Qty") = CType(RptMedicine.Items(i).FindControl("hdnQty"), HtmlInputHidden).Value
+                    Dr1("Loose") = CType(RptMedicine.Items(i).FindControl("hdnLoose"), HtmlInputHidden).Value
+                    Dr1("Breakable") = CType(RptMedicine.Items(i).FindControl("hidBreakable"), HtmlInputHidden).Value
+                    Dr1("BreakableQty") = CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value
+                    Dr1("Discount") = CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
+                    Dr1("DiscountPer") = CType(RptMedicine.Items(i).FindControl("hidDiscper"), HtmlInputHidden).Value
+                    Dr1("Coper") = CType(RptMedicine.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value
+                    Dr1("CopayAmt") = CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value
+                    Dr1("Stockable") = CType(RptMedicine.Items(i).FindControl("hidStockable"), HtmlInputHidden).Value
+                    Dr1("BatchRqd") = CType(RptMedicine.Items(i).FindControl("hidBatchRqd"), HtmlInputHidden).Value
+                    Dr1("TotalAmount") = CType(RptMedicine.Items(i).FindControl("hidTotalAmount"), HtmlInputHidden).Value
+                    Dr1("MedTax") = CType(RptMedicine.Items(i).FindControl("hidMedTax"), HtmlInputHidden).Value
+                    Dr1("MedCess") = CType(RptMedicine.Items(i).FindControl("hidMedCess"), HtmlInputHidden).Value
+                    If e.CommandArgument = CType(RptMedicine.Items(i).FindControl("hidslno"), HtmlInputHidden).Value Then
                         Dr1("Removed") = 1
                     Else
-                        Dr1("Removed") = CType(GetRptItem.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value
+                        Dr1("Removed") = CType(RptMedicine.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value
                     End If
-                    Dr1("BmcSlno") = CType(GetRptItem.Items(i).FindControl("hidBmcSlno"), HtmlInputHidden).Value
-                    Dr1("DocType") = CType(GetRptItem.Items(i).FindControl("hidDocType"), HtmlInputHidden).Value
-                    Dr1("ItemSlno") = CType(GetRptItem.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value
-                    Dr1("DocNo") = CType(GetRptItem.Items(i).FindControl("hidDocNo"), HtmlInputHidden).Value
-                    Dr1("ItemRefund") = CType(GetRptItem.Items(i).FindControl("hidItemRefund"), HtmlInputHidden).Value
-                    Dr1("Scheme") = CType(GetRptItem.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
-                    Dr1("TaxDesc") = CType(GetRptItem.Items(i).FindControl("hidTaxDesc"), HtmlInputHidden).Value
-                    Dr1("TaxPer") = CType(GetRptItem.Items(i).FindControl("hidTaxPer"), HtmlInputHidden).Value
-                    Dr1("Cessper") = CType(GetRptItem.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
-                    Dr1("TaxAmount") = CType(GetRptItem.Items(i).FindControl("hidTaxAmount"), HtmlInputHidden).Value
-                    Dr1("CessAmount") = CType(GetRptItem.Items(i).FindControl("hidCessAmount"), HtmlInputHidden).Value
-                    Dr1("PatPayTax") = CType(GetRptItem.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value
-                    Dr1("CusPayTax") = CType(GetRptItem.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value
-                    Dr1("CessCh") = CType(GetRptItem.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value
-                    Dr1("CessCr") = CType(GetRptItem.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value
-                    Dr1("TaxCode") = CType(GetRptItem.Items(i).FindControl("hidTaxCode"), HtmlInputHidden).Value
-                    Dr1("CusPayTax") = CType(GetRptItem.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value
-                    Dr1("TaxCode") = CType(GetRptItem.Items(i).FindControl("hidTaxCode"), HtmlInputHidden).Value
-                    Dr1("ActTaxcode") = CType(GetRptItem.Items(i).FindControl("hidActTaxCode"), HtmlInputHidden).Value
-                    Dr1("ou_code") = CType(GetRptItem.Items(i).FindControl("hdnOuCode"), HtmlInputHidden).Value
+                    Dr1("BmcSlno") = CType(RptMedicine.Items(i).FindControl("hidBmcSlno"), HtmlInputHidden).Value
+                    Dr1("DocType") = CType(RptMedicine.Items(i).FindControl("hidDocType"), HtmlInputHidden).Value
+                    Dr1("ItemSlno") = CType(RptMedicine.Items(i).FindControl("hidItemSlno"), HtmlInputHidden).Value
+                    Dr1("DocNo") = CType(RptMedicine.Items(i).FindControl("hidDocNo"), HtmlInputHidden).Value
+                    Dr1("ItemRefund") = CType(RptMedicine.Items(i).FindControl("hidItemRefund"), HtmlInputHidden).Value
+                    Dr1("Scheme") = CType(RptMedicine.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
+                    Dr1("TaxDesc") = CType(RptMedicine.Items(i).FindControl("hidTaxDesc"), HtmlInputHidden).Value
+                    Dr1("TaxPer") = CType(RptMedicine.Items(i).FindControl("hidTaxPer"), HtmlInputHidden).Value
+                    Dr1("Cessper") = CType(RptMedicine.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
+                    Dr1("TaxAmount") = CType(RptMedicine.Items(i).FindControl("hidTaxAmount"), HtmlInputHidden).Value
+                    Dr1("CessAmount") = CType(RptMedicine.Items(i).FindControl("hidCessAmount"), HtmlInputHidden).Value
+                    Dr1("PatPayTax") = CType(RptMedicine.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value
+                    Dr1("CusPayTax") = CType(RptMedicine.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value
+                    Dr1("CessCh") = CType(RptMedicine.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value
+                    Dr1("CessCr") = CType(RptMedicine.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value
+                    Dr1("TaxCode") = CType(RptMedicine.Items(i).FindControl("hidTaxCode"), HtmlInputHidden).Value
+                    Dr1("ActTaxcode") = CType(RptMedicine.Items(i).FindControl("hidActTaxCode"), HtmlInputHidden).Value
+                    Dr1("ou_code") = CType(RptMedicine.Items(i).FindControl("hdnOuCode"), HtmlInputHidden).Value
 
-                    Dim GetRptChild As Repeater = CType(GetRptItem.Items(i).FindControl("RptAllData"), Repeater)
+                    Dim GetRptChild As Repeater = CType(RptMedicine.Items(i).FindControl("RptAllData"), Repeater)
                     For j = 0 To GetRptChild.Items.Count - 1
                         _DrAllData = DtAllData.NewRow()
 
@@ -884,17 +864,13 @@ Partial Class NS_IssuetoPatientDup
                     GetRptChild = Nothing
                     DtFooterrepeatr.Rows.Add(Dr1)
                 Next
-                GetRptItem = Nothing
                 DtFooterrepeatr.AcceptChanges()
                 RptMedicine.DataSource = DtFooterrepeatr
                 RptMedicine.DataBind()
-                Dim Count As Double = 0
                 For i = 0 To RptMedicine.Items.Count - 1
                     If CType(RptMedicine.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value <> 1 Then
-                        Dim AllDataRpt1 As New Repeater
-                        AllDataRpt1 = RptMedicine.Items(i).FindControl("RptAllData")
+                        Dim AllDataRpt1 As Repeater = RptMedicine.Items(i).FindControl("RptAllData")
                         Dim MedCod As String = CType(RptMedicine.Items(i).FindControl("hidMedCode"), HtmlInputHidden).Value
-                        Count = Count + Val(CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value)
                         Dim DrMedCde() As DataRow = DtAllData.Select("MedCode='" + MedCod + "'", "")
                         AllDataRpt1.DataSource = DrMedCde
                         AllDataRpt1.DataBind()
@@ -915,14 +891,14 @@ Partial Class NS_IssuetoPatientDup
                 hidEditTax.Value = ""
                 FillBatchRepeater()
                 If hidRemovedMode.Value = "E" Then
-                    _GenFun.RunScript(Me, "DisableItems();", False)
+                    _genFun.RunScript(Me, "DisableItems();", False)
                     btSave.Enabled = True
 
                 End If
-                _GenFun.RunScript(Me, "$('#txtDoc').attr('disabled', 'disabled');", True)
-                _GenFun.RunScript(Me, "$('#txtIssuedBy').attr('disabled', 'disabled');", True)
+                _genFun.RunScript(Me, "$('#txtDoc').attr('disabled', 'disabled');", True)
+                _genFun.RunScript(Me, "$('#txtIssuedBy').attr('disabled', 'disabled');", True)
             Catch ex As Exception
-                _GenFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
+                _genFun.AddToLogFile("Method : " + MethodInfo.GetCurrentMethod().Name + " , " + "Exception: " + ex.Message + " Exception Path : " + Current.Request.RawUrl, ex, "", "")
             End Try
         End If
         GetAmount()

@@ -27,10 +27,8 @@ Partial Public Class NS_IssuetoPatientDup
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         _genFun.CheckSession()
-        Dim msgStr As String = ""
 
-        Dim localGenFun As New GenFunction
-        Dim _ipIssueBLL As New Cylaza.Mediware.CAS.Domain.NurseStationBLL
+        Dim _nurseStationBLL As New NurseStationBLL
 
         ' This is IP counter please see the value 
         LoadInpatientInfo()
@@ -41,10 +39,6 @@ Partial Public Class NS_IssuetoPatientDup
             ' The admit date is rewritten as yyyy/MM/dd with the invariant culture, so client
             ' script gets the same format whatever the server culture.
             hdnAdmitDays.Value = admitDt.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture)
-
-            If Request("CModule") = "CD" Then
-
-            End If
 
             If Request("MenuFrom") = "MM" Then
                 _genFun.RunScript(Me, "$('#RptMedicine_imgAdd').attr('disabled','disabled');", True)
@@ -68,8 +62,7 @@ Partial Public Class NS_IssuetoPatientDup
             txtIssuedBy.Value = Session("UserName").ToString.Trim.ToUpper
 
 
-            Dim dtDisc As DataTable = New DataTable
-            dtDisc = _ipIssueBLL.GetDiscDetls()
+            Dim dtDisc As DataTable = _nurseStationBLL.GetDiscDetls()
             ' With no discount settings row, the mandatory flags are not set here.
             If dtDisc.Rows.Count > 0 Then
                 Me.hdnAuthorMand.Value = dtDisc.Rows(0)("AuthorityMand").ToString()
@@ -81,17 +74,16 @@ Partial Public Class NS_IssuetoPatientDup
 
         ' Tax settings are read on every request, postbacks included; a null column falls back to
         ' "N", or to an empty string for the nil tax code and description.
-        Dim dtGstNetTax As DataTable = New DataTable
-        dtGstNetTax = _issuetoPatBll.GetGstParameters(CStr(Session("HoCode")))
+        Dim dtGstNetTax As DataTable = _issuetoPatBll.GetGstParameters(CStr(Session("HoCode")))
         If dtGstNetTax.Rows.Count > 0 Then
-            gstNetTax = IIf(IsDBNull(dtGstNetTax.Rows(0)("TaxOnNet")) = True, "N", dtGstNetTax.Rows(0)("TaxOnNet"))
+            gstNetTax = IIf(IsDBNull(dtGstNetTax.Rows(0)("TaxOnNet")), "N", dtGstNetTax.Rows(0)("TaxOnNet"))
             hidTaxOnNet.Value = gstNetTax
-            hfGSTTIpPatient.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("MHC_PHTAXCALCINPATIENTMODE")) = True, "N", dtGstNetTax.Rows(0)("MHC_PHTAXCALCINPATIENTMODE"))
+            hfGSTTIpPatient.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("MHC_PHTAXCALCINPATIENTMODE")), "N", dtGstNetTax.Rows(0)("MHC_PHTAXCALCINPATIENTMODE"))
 
-            hdnmhcNillTaxCode.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("MHC_NILTXCODE")) = True, "", dtGstNetTax.Rows(0)("MHC_NILTXCODE"))
-            hdnMhcNillTaxDesc.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("TXC_DESC")) = True, "", dtGstNetTax.Rows(0)("TXC_DESC"))
+            hdnmhcNillTaxCode.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("MHC_NILTXCODE")), "", dtGstNetTax.Rows(0)("MHC_NILTXCODE"))
+            hdnMhcNillTaxDesc.Value = IIf(IsDBNull(dtGstNetTax.Rows(0)("TXC_DESC")), "", dtGstNetTax.Rows(0)("TXC_DESC"))
 
-            gstExist = IIf(IsDBNull(dtGstNetTax.Rows(0)("ITMGST")) = True, "N", dtGstNetTax.Rows(0)("ITMGST"))
+            gstExist = IIf(IsDBNull(dtGstNetTax.Rows(0)("ITMGST")), "N", dtGstNetTax.Rows(0)("ITMGST"))
             hidMhcGst.Value = gstExist
 
             ' Only "Y" renames the label; any other value keeps its existing text.
@@ -105,24 +97,19 @@ Partial Public Class NS_IssuetoPatientDup
         LoadSpecificRights()
         _genFun.RunScript(Me, "LoadDatePicker();", True)
 
-        Dim hospitalSettingsInfo As New HospitalSettingsDto
         Dim _settingsBLL As New SettingsBLL
-        hospitalSettingsInfo = _settingsBLL.GetHospitalSettings()
-        decimalCount = Convert.ToDecimal(hospitalSettingsInfo.HospitalDecimal)
+        Dim hospitalSettingsInfo As HospitalSettingsDto = _settingsBLL.GetHospitalSettings()
+        decimalCount = hospitalSettingsInfo.HospitalDecimal
 
-        Dim hospitalDTO As New HospitalDto
         Dim _hospitalBLL As New HospitalBLL
         Dim _searchCriteria As New Criteria
         ' The first hospital record returned for an empty criteria is used.
-        hospitalDTO = _hospitalBLL.Retrieve(_searchCriteria)(0)
+        Dim hospitalDTO As HospitalDto = _hospitalBLL.Retrieve(_searchCriteria)(0)
         ' A zero inventory precision falls back to 3 decimals: Hon_Inventorydecimal 0 gives 3,
         ' while 2 stays 2.
-        invDecimalcount = IIf(Convert.ToDecimal(hospitalDTO.Hon_Inventorydecimal) = 0, 3, Convert.ToDecimal(hospitalDTO.Hon_Inventorydecimal))
+        invDecimalcount = If(hospitalDTO.Hon_Inventorydecimal = 0, 3, hospitalDTO.Hon_Inventorydecimal)
 
-        Dim mhcode As String
-        mhcode = Session("HoCode").ToString()
-
-        hfmhcode.Value = mhcode
+        hfmhcode.Value = Session("HoCode").ToString()
 
         ' Hidden fields pass both precisions to client-side rounding.
         hdndecimalcount.Value = decimalCount

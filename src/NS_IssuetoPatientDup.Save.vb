@@ -17,12 +17,8 @@ Partial Class NS_IssuetoPatientDup
 
                     If hdnActionState.Value <> "ContinueSave" Then
                         Dim beService As New ServiceEntryBLL
-                        Dim dtTable As New DataTable
                         Dim strSplitAmt() As String
                         Dim strCreditStatus As String = ""
-                        Dim dblAllocatedAmount As Double = 0.0
-                        Dim dblContinueAmount As Double = 0.0
-                        Dim dbContinueLmt As Double = 0.0
 
                         strCreditStatus = beService.CreditLimit("I", Request.QueryString("IpNo"), hidins_slno.Value, Session("HoCode").ToString.Trim, txtfinalamt.Value, 0)
 
@@ -43,7 +39,7 @@ Partial Class NS_IssuetoPatientDup
                         End If
                     End If
 
-                    Dim intReturnValue As String
+                    Dim strReturnValue As String
                     Dim blMaster As IPIssuetoPatientsDto
                     Dim masRows As List(Of IPIssuetoPatientsDto)
                     Dim mPcntAmt As Double
@@ -135,53 +131,41 @@ Partial Class NS_IssuetoPatientDup
                     If Val(txtgrosssales.Value) > 0 Then
                         mPcntAmt = (Val(txtdiscount.Value) * 100) / Val(txtgrosssales.Value)
                     End If
-                    blMaster.BMN_DISPER = Math.Round(mPcntAmt, Convert.ToInt32(decimalCount))
+                    blMaster.BMN_DISPER = Math.Round(mPcntAmt, decimalCount)
 
-                    Dim mTaxAmt As Double = 0.0
-                    Dim mTaxCess As Double = 0.0
+                    Dim mCessCr As Double = 0.0
+                    Dim mCessCh As Double = 0.0
                     Dim mCgst As Double = 0.0
                     Dim mSgst As Double = 0.0
-                    Dim mTotTaxAmt As Double = 0
-                    Dim mTotCessAmt As Double = 0
+                    Dim mTotTaxCh As Double = 0
+                    Dim mTotTaxCr As Double = 0
                     Dim mSplittax1Amt As Double = 0.0
                     Dim mSplittax2Amt As Double = 0.0
                     Dim mSplittax3Amt As Double = 0.0
                     Dim mSplittax4Amt As Double = 0.0
-                    Dim mSplitTenper As Double = 0
+                    Dim mCgstSplit As Double = 0
 
                     For i As Integer = 0 To RptMedicine.Items.Count - 1
                         If CDbl(CType(RptMedicine.Items(i).FindControl("hdnRemoved"), HtmlInputHidden).Value) <> 1 Then
                             Dim strDisc As String = ""
-                            Dim strDiscPer As String = ""
                             Dim strBreakable As String = ""
                             Dim strBreakableQty As String = ""
-                            Dim strCopayAmt As String = ""
                             Dim strCopayPer As String = ""
                             Dim strScheme As String = ""
                             Dim strTaxcode As String = ""
                             Dim strTaxPer As String = ""
                             Dim strCessCode As String = ""
-                            Dim strPatPayTax As String = ""
-                            Dim strCusPayTax As String = ""
-                            Dim strCessChargeCode As String = ""
-                            Dim strCessCreditCode As String = ""
                             Dim strmhcGST As String = ""
 
 
                             strDisc = CType(RptMedicine.Items(i).FindControl("hidDisc"), HtmlInputHidden).Value
-                            strDiscPer = CType(RptMedicine.Items(i).FindControl("hidDiscper"), HtmlInputHidden).Value
                             strBreakable = CType(RptMedicine.Items(i).FindControl("hidBreakable"), HtmlInputHidden).Value
                             strBreakableQty = CType(RptMedicine.Items(i).FindControl("hidBreakableQty"), HtmlInputHidden).Value
                             strCopayPer = CType(RptMedicine.Items(i).FindControl("hidCoper"), HtmlInputHidden).Value
-                            strCopayAmt = CType(RptMedicine.Items(i).FindControl("hidCopayamt"), HtmlInputHidden).Value
                             strScheme = CType(RptMedicine.Items(i).FindControl("hidScheme"), HtmlInputHidden).Value
                             strTaxcode = CType(RptMedicine.Items(i).FindControl("hidTaxCode"), HtmlInputHidden).Value
                             strTaxPer = CType(RptMedicine.Items(i).FindControl("hidTaxPer"), HtmlInputHidden).Value
                             strCessCode = CType(RptMedicine.Items(i).FindControl("hidCessper"), HtmlInputHidden).Value
-                            strPatPayTax = CType(RptMedicine.Items(i).FindControl("hidPatPayTax"), HtmlInputHidden).Value
-                            strCusPayTax = CType(RptMedicine.Items(i).FindControl("hidCusPayTax"), HtmlInputHidden).Value
-                            strCessChargeCode = CType(RptMedicine.Items(i).FindControl("hidCessCh"), HtmlInputHidden).Value
-                            strCessCreditCode = CType(RptMedicine.Items(i).FindControl("hidCessCr"), HtmlInputHidden).Value
                             strmhcGST = hidMhcGst.Value
 
                             Dim rpBatch As Repeater = RptMedicine.Items(i).FindControl("RptAllData")
@@ -237,9 +221,9 @@ Partial Class NS_IssuetoPatientDup
                                 bl.MCC_BATCHRQD = CType(rpBatch.Items(k).FindControl("hidABatchRod"), HtmlInputHidden).Value
                                 bl.BMC_GST = gstExist
                                 bl.BMC_TaxNet = gstNetTax
-                                bl.BMN_DISAMT = CDec(Math.Round(Val(CType(rpBatch.Items(k).FindControl("hidADisc"), HtmlInputHidden).Value), Convert.ToInt32(decimalCount)))
-                                bl.BDN_TOTAMOUNT = Math.Round(CDec(CType(rpBatch.Items(k).FindControl("hidAAmount"), HtmlInputHidden).Value), Convert.ToInt32(decimalCount))
-                                bl.BDN_AMOUNT = Math.Round(CDec(CType(rpBatch.Items(k).FindControl("hidAAmount"), HtmlInputHidden).Value), Convert.ToInt32(decimalCount)) - bl.BMN_DISAMT
+                                bl.BMN_DISAMT = CDec(Math.Round(Val(CType(rpBatch.Items(k).FindControl("hidADisc"), HtmlInputHidden).Value), decimalCount))
+                                bl.BDN_TOTAMOUNT = Math.Round(CDec(CType(rpBatch.Items(k).FindControl("hidAAmount"), HtmlInputHidden).Value), decimalCount)
+                                bl.BDN_AMOUNT = Math.Round(CDec(CType(rpBatch.Items(k).FindControl("hidAAmount"), HtmlInputHidden).Value), decimalCount) - bl.BMN_DISAMT
                                 bl.ITC_PURTYPE = CType(rpBatch.Items(k).FindControl("hidAPurType"), HtmlInputHidden).Value
                                 bl.ITC_MRPTYPE = CType(rpBatch.Items(k).FindControl("hidAMrpType"), HtmlInputHidden).Value
                                 bl.BDN_RETQTY = 0
@@ -251,7 +235,7 @@ Partial Class NS_IssuetoPatientDup
 
                                 bl.BMN_DISPER = Val(CType(rpBatch.Items(k).FindControl("hidADiscper"), HtmlInputHidden).Value)
                                 bl.RPN_COPAYMENT = CDec(Val(CType(rpBatch.Items(k).FindControl("hidACopayment"), HtmlInputHidden).Value))
-                                bl.RPN_COPAYMENTPER = CDec(Math.Round(Val(CType(rpBatch.Items(k).FindControl("hidACoper"), HtmlInputHidden).Value), Convert.ToInt32(decimalCount)))
+                                bl.RPN_COPAYMENTPER = CDec(Math.Round(Val(CType(rpBatch.Items(k).FindControl("hidACoper"), HtmlInputHidden).Value), decimalCount))
                                 bl.RPC_SCHEME = strScheme
                                 bl.PDN_BARCODE = ""
                                 bl.PBC_ITC_BREAKABLE = strBreakable
@@ -282,9 +266,9 @@ Partial Class NS_IssuetoPatientDup
                                     End If
                                     bl.BMN_SALETAX = CDec(mTax)
                                 Else
-                                    bl.BMN_SALETAX = Math.Round(CDec(mTax), Convert.ToInt32(decimalCount))
+                                    bl.BMN_SALETAX = Math.Round(CDec(mTax), decimalCount)
                                 End If
-                                bl.BMN_CESS = Math.Round(CDec(mCess), Convert.ToInt32(decimalCount))
+                                bl.BMN_CESS = Math.Round(CDec(mCess), decimalCount)
                                 bl.MultiHospitalCode = Session("HoCode").ToString
                                 masRows.Add(bl)
                                 If hidins_slno.Value = "" Then
@@ -295,57 +279,54 @@ Partial Class NS_IssuetoPatientDup
                                 ''Adding Taxsplit.
                                 ''===================Clculate Taxsplit========================================
                                 If bl.BMC_GST = "Y" Then
-                                    Dim dtGstItemTaxs As New DataTable
+                                    Dim dtGstItemTaxs As DataTable = _issuetoPatBll.GetGstItemDetails(bl.IT_CODE)
                                     Dim oCgst As Object
                                     Dim oSgst As Object
-                                    Dim cgstPer As Decimal
-                                    Dim sgstPer As Decimal
-                                    dtGstItemTaxs = _issuetoPatBll.GetGstItemDetails(bl.IT_CODE)
                                     oCgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_CGSTPER")), 0, dtGstItemTaxs.Rows(0)("ITN_CGSTPER"))
                                     oSgst = IIf(IsDBNull(dtGstItemTaxs.Rows(0)("ITN_SGSTPER")), 0, dtGstItemTaxs.Rows(0)("ITN_SGSTPER"))
                                     If oCgst <> 0 And oSgst <> 0 Then
                                         bl.BMC_cgstPer = ((bl.TXN_SALPER * oCgst) / 100)
                                         bl.BMC_sgstPer = ((bl.TXN_SALPER * oSgst) / 100)
-                                        mSplitTenper = (CDbl(bl.BMN_SALETAX) * CDbl(oCgst) / 100)
-                                        bl.BMC_cgst = FormatNumber(mSplitTenper, CInt(decimalCount))
-                                        bl.BMC_sgst = FormatNumber(CDec(bl.BMN_SALETAX - bl.BMC_cgst), CInt(decimalCount))
-                                        Dim mtaxsplit1Amt As Decimal = bl.BMC_sgst  ''SGST   
-                                        Dim mtaxsplit3Amt As Decimal = bl.BMC_cgst   ''CGST
+                                        mCgstSplit = (CDbl(bl.BMN_SALETAX) * CDbl(oCgst) / 100)
+                                        bl.BMC_cgst = FormatNumber(mCgstSplit, decimalCount)
+                                        bl.BMC_sgst = FormatNumber(CDec(bl.BMN_SALETAX - bl.BMC_cgst), decimalCount)
+                                        Dim sgstAmt As Decimal = bl.BMC_sgst  ''SGST   
+                                        Dim cgstAmt As Decimal = bl.BMC_cgst   ''CGST
 
                                         Dim taxsplit1Ch As Decimal
                                         Dim taxsplit1Cr As Decimal
                                         Dim taxsplit2Ch As Decimal
                                         Dim taxsplit2Cr As Decimal
-                                        Dim taxCess As Decimal
-                                        Dim taxCessAmt As Decimal
+                                        Dim cessCh As Decimal
+                                        Dim cessCr As Decimal
                                         If ChkInsurance.Checked Or (hidScCode.Value <> "") Then ''Insurance selected
                                             If strScheme = "Y" Then ''Item is not exempted
-                                                taxsplit1Ch = (mtaxsplit1Amt * strCopayPer) / 100
-                                                taxsplit1Ch = Math.Round(taxsplit1Ch, Convert.ToInt32(decimalCount))
-                                                taxsplit1Cr = mtaxsplit1Amt - taxsplit1Ch
+                                                taxsplit1Ch = (sgstAmt * strCopayPer) / 100
+                                                taxsplit1Ch = Math.Round(taxsplit1Ch, decimalCount)
+                                                taxsplit1Cr = sgstAmt - taxsplit1Ch
 
-                                                taxsplit2Ch = (mtaxsplit3Amt * strCopayPer) / 100
-                                                taxsplit2Ch = Math.Round(taxsplit2Ch, Convert.ToInt32(decimalCount))
-                                                taxsplit2Cr = mtaxsplit3Amt - taxsplit2Ch
+                                                taxsplit2Ch = (cgstAmt * strCopayPer) / 100
+                                                taxsplit2Ch = Math.Round(taxsplit2Ch, decimalCount)
+                                                taxsplit2Cr = cgstAmt - taxsplit2Ch
 
-                                                taxCess = (CDbl(bl.BMN_CESS) * CDbl(strCopayPer)) / 100
-                                                taxCessAmt = FormatNumber(bl.BMN_CESS - taxCess, CInt(decimalCount))
+                                                cessCh = (CDbl(bl.BMN_CESS) * CDbl(strCopayPer)) / 100
+                                                cessCr = FormatNumber(bl.BMN_CESS - cessCh, decimalCount)
 
                                             Else
-                                                taxsplit1Ch = mtaxsplit1Amt
-                                                taxsplit2Ch = mtaxsplit3Amt
+                                                taxsplit1Ch = sgstAmt
+                                                taxsplit2Ch = cgstAmt
                                                 taxsplit1Cr = 0
                                                 taxsplit2Cr = 0
-                                                taxCess = bl.BMN_CESS
-                                                taxCessAmt = 0
+                                                cessCh = bl.BMN_CESS
+                                                cessCr = 0
                                             End If
                                         Else
-                                            taxsplit1Ch = mtaxsplit1Amt
-                                            taxsplit2Ch = mtaxsplit3Amt
+                                            taxsplit1Ch = sgstAmt
+                                            taxsplit2Ch = cgstAmt
                                             taxsplit1Cr = 0
                                             taxsplit2Cr = 0
-                                            taxCess = bl.BMN_CESS
-                                            taxCessAmt = 0
+                                            cessCh = bl.BMN_CESS
+                                            cessCr = 0
                                         End If
 
 
@@ -362,11 +343,11 @@ Partial Class NS_IssuetoPatientDup
                                         mSplittax3Amt = mSplittax3Amt + CDbl(bl.BMC_Taxsplit2Ch)
                                         mSplittax4Amt = mSplittax4Amt + CDbl(bl.BMC_Taxsplit2Cr)
 
-                                        mTotTaxAmt = mTotTaxAmt + Val(bl.BMC_Taxsplit1Ch) + Val(bl.BMC_Taxsplit2Ch)
-                                        mTotCessAmt = mTotCessAmt + Val(bl.BMC_Taxsplit1Cr) + Val(bl.BMC_Taxsplit2Cr)
+                                        mTotTaxCh = mTotTaxCh + Val(bl.BMC_Taxsplit1Ch) + Val(bl.BMC_Taxsplit2Ch)
+                                        mTotTaxCr = mTotTaxCr + Val(bl.BMC_Taxsplit1Cr) + Val(bl.BMC_Taxsplit2Cr)
 
-                                        mTaxCess = mTaxCess + Val(taxCess)
-                                        mTaxAmt = mTaxAmt + Val(taxCessAmt)
+                                        mCessCh = mCessCh + Val(cessCh)
+                                        mCessCr = mCessCr + Val(cessCr)
                                         mCgst = CDbl(bl.BMC_cgst) + mCgst
                                         mSgst = CDbl(bl.BMC_sgst) + mSgst
                                     Else
@@ -390,59 +371,59 @@ Partial Class NS_IssuetoPatientDup
                     Next
 
                     Dim dblNETAmount As Double = CDbl(masRows.Sum(Function(p) p.BDN_AMOUNT))
-                    Dim dblTaxAmount As Double = CDbl(masRows.Sum(Function(p) p.BMN_DISAMT))
+                    Dim dblDiscAmount As Double = CDbl(masRows.Sum(Function(p) p.BMN_DISAMT))
                     Dim mGross As Double = CDbl(masRows.Where(Function(p) p.BDC_CANCEL = "N").Sum(Function(p) p.BDN_TOTAMOUNT))
 
-                    blMaster.BMN_GRAMT = Math.Round(mGross, Convert.ToInt32(decimalCount))
-                    blMaster.BMN_NETAMT = Math.Round(dblNETAmount, Convert.ToInt32(decimalCount))
-                    blMaster.BMN_DISAMT = Math.Round(dblTaxAmount, Convert.ToInt32(decimalCount))
+                    blMaster.BMN_GRAMT = Math.Round(mGross, decimalCount)
+                    blMaster.BMN_NETAMT = Math.Round(dblNETAmount, decimalCount)
+                    blMaster.BMN_DISAMT = Math.Round(dblDiscAmount, decimalCount)
                     blMaster.BMC_totTaxsplit1Ch = CDec(mSplittax1Amt)
                     blMaster.BMC_totTaxsplit1Cr = CDec(mSplittax2Amt)
                     blMaster.BMC_totTaxsplit2Ch = CDec(mSplittax3Amt)
                     blMaster.BMC_totTaxsplit2Cr = CDec(mSplittax4Amt)
-                    blMaster.BMN_SALETAXCH = CDec(mTotTaxAmt)
-                    blMaster.BMN_SALETAXCR = CDec(mTotCessAmt)
-                    blMaster.BMN_CESSCH = CDec(mTaxCess)
-                    blMaster.BMN_CESSCR = CDec(mTaxAmt)
-                    blMaster.BMC_sgstTotal = Math.Round(mSgst, Convert.ToInt32(decimalCount))
-                    blMaster.BMC_cgstTotal = Math.Round(mCgst, Convert.ToInt32(decimalCount))
+                    blMaster.BMN_SALETAXCH = CDec(mTotTaxCh)
+                    blMaster.BMN_SALETAXCR = CDec(mTotTaxCr)
+                    blMaster.BMN_CESSCH = CDec(mCessCh)
+                    blMaster.BMN_CESSCR = CDec(mCessCr)
+                    blMaster.BMC_sgstTotal = Math.Round(mSgst, decimalCount)
+                    blMaster.BMC_cgstTotal = Math.Round(mCgst, decimalCount)
                     ''Multi Discount Percent Availabale validation.
                     If HidCrLmtPntNo.Value <> "" AndAlso dblOverAllocAmount <> 0 AndAlso CreditLimtMsg.InnerHtml <> "" Then
                         Dim strDiscStatus As String
                         strDiscStatus = New NSPatientSearchBLL().PatientWiseDiscCheck(HidCrLmtPntNo.Value, 0, dblOverAllocAmount)
                         If strDiscStatus = "-1" Then
-                            intReturnValue = "Discount Limit has Already Reached for the Patient"
+                            strReturnValue = "Discount Limit has Already Reached for the Patient"
                         Else
                             If strDiscStatus = "-2" Then
-                                intReturnValue = "Discount Limit Date is less than Current Date"
+                                strReturnValue = "Discount Limit Date is less than Current Date"
                             Else
                                 If CDbl(strDiscStatus) <> dblOverAllocAmount Then
-                                    intReturnValue = "Given discount is not within the limit, Maximum Discount Limit is:" & strDiscStatus & ""
+                                    strReturnValue = "Given discount is not within the limit, Maximum Discount Limit is:" & strDiscStatus
                                 Else
                                     If masRows.Count > 0 Then
-                                        intReturnValue = _issuetoPatBll.SaveIssueToPatient(blMaster, masRows, HidCrLmtPntNo.Value, Convert.ToInt32(decimalCount))
+                                        strReturnValue = _issuetoPatBll.SaveIssueToPatient(blMaster, masRows, HidCrLmtPntNo.Value, decimalCount)
                                     End If
                                 End If
                             End If
                         End If
                     Else
                         If masRows.Count > 0 Then
-                            intReturnValue = _issuetoPatBll.SaveIssueToPatient(blMaster, masRows, "", Convert.ToInt32(decimalCount))
+                            strReturnValue = _issuetoPatBll.SaveIssueToPatient(blMaster, masRows, "", decimalCount)
                         End If
                     End If
-                    If intReturnValue = "True" Then
+                    If strReturnValue = "True" Then
                         _genFun.RunScript(Me, "ShowError('Info','Data saved successfully. ')", False)
                         ClearAllElements()
                         btSave.Enabled = True
                         ''Get AvailableDIscountBalance
                         If hidins_slno.Value = "" Then
                             If HidCrLmtPntNo.Value <> "" Then
-                                Dim beServiceEntry1 As New NSPatientSearchBLL
+                                Dim patientSearch As New NSPatientSearchBLL
                                 Dim strDisc As String = ""
                                 CreditLimtMsg.InnerHtml = ""
                                 CreditLimtMsg.Visible = False
                                 _genFun.RunScript(Me, "$('#CreditLimtMsg').html('');", False)
-                                strDisc = beServiceEntry1.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
+                                strDisc = patientSearch.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
                                 If strDisc <> Nothing AndAlso strDisc <> "0" Then
                                     CreditLimtMsg.Visible = True
                                     CreditLimtMsg.InnerHtml = ""
@@ -459,38 +440,38 @@ Partial Class NS_IssuetoPatientDup
                             FillPatientInfo()
                         End If
                     Else
-                        _genFun.RunScript(Me, "ShowError('Info','" & If(String.IsNullOrEmpty(intReturnValue), "Nothing to save. ", intReturnValue) & "')", False)
+                        _genFun.RunScript(Me, "ShowError('Info','" & If(String.IsNullOrEmpty(strReturnValue), "Nothing to save. ", strReturnValue) & "')", False)
                     End If
                 End If
             Else
                 If hidRemovedMode.Value = "R" Then
-                    Dim strDeletStaus As String
+                    Dim strDeleteStatus As String
                     If HidCrLmtPntNo.Value <> "" Then
                         ''update if Discount limit 
                         If Request("EntryFrom") = "CA" Then
-                            strDeletStaus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("CAPHOuCode").ToString, Session("UserCode").ToString, HidCrLmtPntNo.Value, hfreason.Value)
+                            strDeleteStatus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("CAPHOuCode").ToString, Session("UserCode").ToString, HidCrLmtPntNo.Value, hfreason.Value)
                         Else
-                            strDeletStaus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("OutletCode").ToString, Session("UserCode").ToString, HidCrLmtPntNo.Value, hfreason.Value)
+                            strDeleteStatus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("OutletCode").ToString, Session("UserCode").ToString, HidCrLmtPntNo.Value, hfreason.Value)
                         End If
                     Else
                         If Request("EntryFrom") = "CA" Then
-                            strDeletStaus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("CAPHOuCode").ToString, Session("UserCode").ToString, "", hfreason.Value) ''Changed on 29 Apr 2013
+                            strDeleteStatus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("CAPHOuCode").ToString, Session("UserCode").ToString, "", hfreason.Value) ''Changed on 29 Apr 2013
                         Else
-                            strDeletStaus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("OutletCode").ToString, Session("UserCode").ToString, "", hfreason.Value) ''Changed on 29 Apr 2013
+                            strDeleteStatus = _issuetoPatBll.DeleteIssueToPatient(hidprevReqNo.Value, hidPrevBmNo.Value, Session("OutletCode").ToString, Session("UserCode").ToString, "", hfreason.Value) ''Changed on 29 Apr 2013
                         End If
                     End If
-                    If strDeletStaus = "True" Then
+                    If strDeleteStatus = "True" Then
                         _genFun.RunScript(Me, "ShowError('Info','Data deleted successfully. ')", False)
                         FillMasterRepeater()
                         ClearAllElements()
                         If hidins_slno.Value = "" Then
                             If HidCrLmtPntNo.Value <> "" Then
-                                Dim beServiceEntry1 As New NSPatientSearchBLL
+                                Dim patientSearch As New NSPatientSearchBLL
                                 Dim strDisc As String = ""
                                 CreditLimtMsg.InnerHtml = ""
                                 CreditLimtMsg.Visible = False
                                 _genFun.RunScript(Me, "$('#CreditLimtMsg').html('');", False)
-                                strDisc = beServiceEntry1.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
+                                strDisc = patientSearch.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
                                 If strDisc <> Nothing AndAlso strDisc <> "0" Then
                                     CreditLimtMsg.Visible = True
                                     CreditLimtMsg.InnerHtml = ""
@@ -504,10 +485,10 @@ Partial Class NS_IssuetoPatientDup
                             End If
                         End If
                     Else
-                        If strDeletStaus = "Refund" Then
+                        If strDeleteStatus = "Refund" Then
                             _genFun.RunScript(Me, "ShowError('Warning','Bill cannot be deleted , Bill is refunded.');", True)
                         Else
-                            ShowMessage(strDeletStaus, True)
+                            ShowMessage(strDeleteStatus, True)
                         End If
 
                     End If

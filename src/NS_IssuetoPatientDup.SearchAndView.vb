@@ -46,7 +46,6 @@ Partial Class NS_IssuetoPatientDup
         Return JsonConvert.SerializeObject(New IPConsultBLL().SearchSurgery(prefix))
     End Function
     Private Sub FillData(ReqNo As String, Imno As String, Dic As Dictionary(Of String, String))
-        Dim genfunc As New GenFunction
         Try
             ' This is reset before the item loop adds each item's copay amount, so reloading the
             ' page does not carry over the previous total.
@@ -432,13 +431,11 @@ Partial Class NS_IssuetoPatientDup
             Next
             RptBatchDet.DataSource = DtBind1
             RptBatchDet.DataBind()
-            Dim Rptlotcount As Repeater = RptBatchDet
             ' Every listed batch row is ticked, since all of them belong to the issue.
             For Idx As Integer = 0 To RptBatchDet.Items.Count - 1
 
-                CType(Rptlotcount.Items(Idx).FindControl("chksel"), HtmlInputCheckBox).Checked = True
+                CType(RptBatchDet.Items(Idx).FindControl("chksel"), HtmlInputCheckBox).Checked = True
             Next
-            Rptlotcount = Nothing
 
             Dim DisAmt As Object
             Dim GrTotal As Double

@@ -183,8 +183,6 @@ Partial Public Class NS_IssuetoPatientDup
 
     Private Sub ShowMessage(ByVal sMessage As String, Optional ByVal bAutoHide As Boolean = True)
 
-        ' This local instance shadows the _genFun field.
-        Dim _genFun As New GenFunction
         Dim js As String
 
         If sMessage = "" Then
