@@ -79,10 +79,10 @@ Partial Public Class NS_IssuetoPatientDup
 
                 If Request("EntryFrom") = "CA" Then
                     hidSalesCess.Value = objIppt.GetCessAmount(Session("CAPHOuCode").ToString())
-                    dtBatches = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("CAPHOuCode").ToString())
+                    dtBatches = objDeptissue.GetBatchDetailsForMedicine(MedCode, Session("CAPHOuCode").ToString())
                 Else
                     hidSalesCess.Value = objIppt.GetCessAmount(Session("OutletCode").ToString())
-                    dtBatches = objDeptissue.GeBatchDetailsForMedicine(MedCode, Session("OutletCode").ToString())
+                    dtBatches = objDeptissue.GetBatchDetailsForMedicine(MedCode, Session("OutletCode").ToString())
                 End If
 
                 If dtBatches.Rows.Count > 0 Then

@@ -294,7 +294,7 @@ Partial Public Class NS_IssuetoPatientDup
         txtissueDate.Value = Date.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
         Dim search As New NSPatientSearchBLL()
         HidCrLmtPntNo.Value = search.GetDiscountLimitNo(row("PT_NO"))
-        Dim balance As String = If(HidCrLmtPntNo.Value = "", Nothing, search.GetAvailableDIscountBalance(HidCrLmtPntNo.Value))
+        Dim balance As String = If(HidCrLmtPntNo.Value = "", Nothing, search.GetAvailableDiscountBalance(HidCrLmtPntNo.Value))
         CreditLimtMsg.Visible = balance <> Nothing AndAlso balance <> "0"
         CreditLimtMsg.InnerHtml = If(CreditLimtMsg.Visible, balance, "")
         CheckIPCreditLimit()

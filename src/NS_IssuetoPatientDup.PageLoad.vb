@@ -8,8 +8,6 @@ Imports System.Data
 Partial Public Class NS_IssuetoPatientDup
     Inherits System.Web.UI.Page
 
-#Region "Global Accessories"
-
     Dim invDecimalcount As Decimal
 
     Protected WithEvents hidTaxOnNet As Global.System.Web.UI.HtmlControls.HtmlInputHidden
@@ -19,8 +17,6 @@ Partial Public Class NS_IssuetoPatientDup
     Protected WithEvents hfGSTTIpPatient As Global.System.Web.UI.HtmlControls.HtmlInputHidden
     Protected WithEvents hdnmhcNillTaxCode As Global.System.Web.UI.HtmlControls.HtmlInputHidden
     Protected WithEvents hdnMhcNillTaxDesc As Global.System.Web.UI.HtmlControls.HtmlInputHidden
-
-#End Region
 
 #Region "Page Load Event"
 

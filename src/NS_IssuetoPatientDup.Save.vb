@@ -423,7 +423,7 @@ Partial Class NS_IssuetoPatientDup
                                 CreditLimtMsg.InnerHtml = ""
                                 CreditLimtMsg.Visible = False
                                 _genFun.RunScript(Me, "$('#CreditLimtMsg').html('');", False)
-                                strDisc = patientSearch.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
+                                strDisc = patientSearch.GetAvailableDiscountBalance(HidCrLmtPntNo.Value)
                                 If strDisc <> Nothing AndAlso strDisc <> "0" Then
                                     CreditLimtMsg.Visible = True
                                     CreditLimtMsg.InnerHtml = ""
@@ -471,7 +471,7 @@ Partial Class NS_IssuetoPatientDup
                                 CreditLimtMsg.InnerHtml = ""
                                 CreditLimtMsg.Visible = False
                                 _genFun.RunScript(Me, "$('#CreditLimtMsg').html('');", False)
-                                strDisc = patientSearch.GetAvailableDIscountBalance(HidCrLmtPntNo.Value)
+                                strDisc = patientSearch.GetAvailableDiscountBalance(HidCrLmtPntNo.Value)
                                 If strDisc <> Nothing AndAlso strDisc <> "0" Then
                                     CreditLimtMsg.Visible = True
                                     CreditLimtMsg.InnerHtml = ""

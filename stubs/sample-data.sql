@@ -1,6 +1,6 @@
 -- STAND-IN: sample data. In the hospital this data comes from its other modules (administration,
 -- item master, purchase, admission, billing, refunds); they are not part of this program. This
--- script stands in for them with enough data for every job of the issue page and each refusal.
+-- script stands in for them with enough data for all the issue page does and each refusal.
 -- Dates are relative to the day it is loaded, so the batches keep their order of expiry.
 
 INSERT INTO hospital_settings (hospital_decimal) VALUES (2);

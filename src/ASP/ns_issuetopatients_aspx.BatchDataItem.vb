@@ -3,8 +3,6 @@ Namespace ASP
 Partial Class ns_issuetopatients_aspx
     Inherits NS_IssuetoPatientDup
 
-#Region "Controls"
-#Region "control64"
 
     ''' <summary>
     ''' Runs once per Repeater row during DataBind and copies that row's MedCode into its hidden
@@ -26,9 +24,7 @@ Partial Class ns_issuetopatients_aspx
     target64.Value = Convert.ToString(Container.DataItem("MedCode"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control65"
     'Qty
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -62,9 +58,7 @@ Partial Class ns_issuetopatients_aspx
         target65.Value = Convert.ToString(Container.DataItem("Qty"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control66"
     'Loose
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -89,9 +83,7 @@ Partial Class ns_issuetopatients_aspx
         target66.Value = Convert.ToString(Container.DataItem("Loose"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control67"
     'BatchNo
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -116,9 +108,7 @@ Partial Class ns_issuetopatients_aspx
         target67.Value = Convert.ToString(Container.DataItem("BatchNo"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control68"
     'Aprate
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -143,9 +133,7 @@ Partial Class ns_issuetopatients_aspx
         target68.Value = Convert.ToString(Container.DataItem("PRate"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control69"
     'Amount
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -170,9 +158,7 @@ Partial Class ns_issuetopatients_aspx
         target69.Value = Convert.ToString(Container.DataItem("Amount"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control70"
     'ExpDate
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -198,9 +184,7 @@ Partial Class ns_issuetopatients_aspx
         target70.Value = Convert.ToString(Container.DataItem("ExpDate"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control71"
     'PurType
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -224,9 +208,7 @@ Partial Class ns_issuetopatients_aspx
         target71.Value = Convert.ToString(Container.DataItem("PurType"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control72"
     'MrpType
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -250,9 +232,7 @@ Partial Class ns_issuetopatients_aspx
         target72.Value = Convert.ToString(Container.DataItem("MrpType"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control73"
     'Mrp
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control73() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -276,9 +256,7 @@ Partial Class ns_issuetopatients_aspx
         target73.Value = Convert.ToString(Container.DataItem("Mrp"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control74"
     'ActMrp
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control74() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -303,9 +281,7 @@ Partial Class ns_issuetopatients_aspx
         target74.Value = Convert.ToString(Container.DataItem("ActMrp"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control75"
     'OriginalMrp
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control75() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -327,9 +303,7 @@ Partial Class ns_issuetopatients_aspx
         target75.Value = Convert.ToString(Container.DataItem("OriginalMrp"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control76"
     'Strip
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control76() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -352,9 +326,7 @@ Partial Class ns_issuetopatients_aspx
         target76.Value = Convert.ToString(Container.DataItem("Strip"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control77"
     'Stockable
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control77() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -378,9 +350,7 @@ Partial Class ns_issuetopatients_aspx
         target77.Value = Convert.ToString(Container.DataItem("Stockable"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control78"
     'BatchRod
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control78() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -403,9 +373,7 @@ Partial Class ns_issuetopatients_aspx
         target78.Value = Convert.ToString(Container.DataItem("BatchRod"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control79"
     'QoH
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control79() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -429,9 +397,7 @@ Partial Class ns_issuetopatients_aspx
         target79.Value = Convert.ToString(Container.DataItem("QoH"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control80"
     'SUCode
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control80() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -455,9 +421,7 @@ Partial Class ns_issuetopatients_aspx
         target80.Value = Convert.ToString(Container.DataItem("SUCode"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control81"
     'ItnPack
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control81() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -481,9 +445,7 @@ Partial Class ns_issuetopatients_aspx
         target81.Value = Convert.ToString(Container.DataItem("ItnPack"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control82"
     'TxCode
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control82() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -507,9 +469,7 @@ Partial Class ns_issuetopatients_aspx
         target82.Value = Convert.ToString(Container.DataItem("TxCode"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control83"
     'ActTxCode
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control83() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -531,9 +491,7 @@ Partial Class ns_issuetopatients_aspx
         target83.Value = Convert.ToString(Container.DataItem("ActTxCode"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control84"
     'TxSlaper
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control84() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -557,9 +515,7 @@ Partial Class ns_issuetopatients_aspx
         target84.Value = Convert.ToString(Container.DataItem("TxSlaper"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
-#End Region
 
-#Region "control85"
     'Cessper
     <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Function __BuildControl__control85() As System.Web.UI.HtmlControls.HtmlInputHidden
@@ -572,8 +528,6 @@ Partial Class ns_issuetopatients_aspx
         __BuildControl__control85 = ctrl
     End Function
 
-#End Region
 
-#End Region
 End Class
 End Namespace

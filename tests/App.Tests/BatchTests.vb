@@ -1,4 +1,4 @@
-''' <summary>A medicine and its quantity chosen: its batches (job 3), and a scheme's co-payment for it (job 4).</summary>
+''' <summary>A medicine and its quantity chosen: its batches, and a scheme's co-payment for it.</summary>
 Public Class BatchTests
     Inherits IssueTest
 

@@ -1,4 +1,4 @@
-''' <summary>The domain rules the jobs rest on, against the sample data.</summary>
+''' <summary>The domain rules the page rests on, against the sample data.</summary>
 Public Class DomainTests
     Inherits DatabaseTest
 

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>The patient's earlier issues: listed (job 9), viewed (job 10), cancelled (job 11), items taken off (job 12).</summary>
+''' <summary>The patient's earlier issues: listed, viewed, cancelled, items taken off.</summary>
 Public Class EarlierIssueTests
     Inherits IssueTest
 

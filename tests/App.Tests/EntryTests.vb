@@ -1,4 +1,4 @@
-''' <summary>The issue's list of medicines: add (job 5), edit (job 6), take off and clear (job 7).</summary>
+''' <summary>The issue's list of medicines: add, edit, take off and clear.</summary>
 Public Class EntryTests
     Inherits IssueTest
 

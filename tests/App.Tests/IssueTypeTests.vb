@@ -1,4 +1,4 @@
-''' <summary>A direct or a surgery issue (job 13).</summary>
+''' <summary>A direct or a surgery issue.</summary>
 Public Class IssueTypeTests
     Inherits IssueTest
 

@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Http
 
-''' <summary>Opening the page: from the ward, from the main menu, and the sign-in it needs (jobs 1, 2, 14).</summary>
+''' <summary>Opening the page: from the ward, from the main menu, and the sign-in it needs.</summary>
 Public Class OpenPageTests
     Inherits DatabaseTest
 

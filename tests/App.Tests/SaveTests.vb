@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports System.Web
 
-''' <summary>Saving the issue (job 8): stored, stock taken, next number; its refusals; the GST split.</summary>
+''' <summary>Saving the issue: stored, stock taken, next number; its refusals; the GST split.</summary>
 Public Class SaveTests
     Inherits IssueTest
 

@@ -5,7 +5,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         ''' <summary>
         ''' The item's unexpired batches with stock in the outlet, first expiring first.
         ''' </summary>
-        Public Function GeBatchDetailsForMedicine(itCode As String, outlet As String) As DataTable
+        Public Function GetBatchDetailsForMedicine(itCode As String, outlet As String) As DataTable
             Return Db.Table(
                 "SELECT s.itc_batchno AS ""ITC_BATCHNO"", to_char(s.itd_expdate, 'DD/MM/YYYY') AS ""ITD_EXPDATE"", s.itn_prate AS ""ITN_PRATE"", " &
                 "       s.itc_purtype AS ""ITC_PURTYPE"", s.itc_mrptype AS ""ITC_MRPTYPE"", s.itn_strip AS ""ITN_STRIP"", s.su_code AS ""SU_CODE"", " &

@@ -46,7 +46,7 @@ Namespace Cylaza.Mediware.CAS.Domain
         End Function
 
         ''' <summary>The discount still available under the limit, "0" when none, Nothing without a limit.</summary>
-        Public Function GetAvailableDIscountBalance(limitNo As String) As String
+        Public Function GetAvailableDiscountBalance(limitNo As String) As String
             Dim balance As Object = Db.Scalar("SELECT limit_amt - used_amt FROM disc_limit WHERE limit_no = @p0", limitNo)
             If balance Is Nothing Then Return Nothing
             If CDec(balance) <= 0 Then Return "0"
